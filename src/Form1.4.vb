@@ -38,11 +38,6 @@ Partial Public Class Form1
     Dim m_sRemoteDir As String = ""
     Private m_sLocalDir As String = ""
     Dim m_bFormLoaded As Boolean = False
-    ''' <summary>
-    ''' Created during construction, after MyBase.New and before InitializeComponent, so there is
-    ''' one instance per form.
-    ''' </summary>
-    Private Property WebVerCheck As New DevPower.Net.WebVersionCheck
 
 #End Region
 

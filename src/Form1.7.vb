@@ -75,8 +75,8 @@ Partial Public Class Form1
                 ' This block reads ahead until it meets a line that is not a map. That first
                 ' non-map line stays in line and still goes through every test below in this same
                 ' pass. A new test placed above this block would miss it.
-                If LCase(Left(Trim(line), 5)) = "<map>" Then
-                    Do While LCase(Left(Trim(line), 5)) = "<map>"
+                If LCase(Strings.Left(Trim(line), 5)) = "<map>" Then
+                    Do While LCase(Strings.Left(Trim(line), 5)) = "<map>"
                         dialog1 = LCase(Trim(line))
                         dialog1 = Replace(dialog1, "<map>", "")
                         dialog1 = Replace(dialog1, "</map>", "")
@@ -99,9 +99,9 @@ Partial Public Class Form1
                 End If
 
 
-                If LCase(Left(Trim(line), 7)) = "<local>" Then
-                    Do While LCase(Left(Trim(line), 8)) <> "</local>"
-                        If LCase(Left(Trim(line), 9)) = "<address>" Then
+                If LCase(Strings.Left(Trim(line), 7)) = "<local>" Then
+                    Do While LCase(Strings.Left(Trim(line), 8)) <> "</local>"
+                        If LCase(Strings.Left(Trim(line), 9)) = "<address>" Then
                             ckIP.Checked = True
                             address = Trim(line)
                             address = Replace(address, "<address>", "")
@@ -113,7 +113,7 @@ Partial Public Class Form1
                         ' The starred tag form marks the setting as off. Address, subnet and
                         ' gateway all write ckIP. Whichever of them comes last in the file decides
                         ' its final state.
-                        If Left(line, 10) = "<address*>" Then
+                        If Strings.Left(line, 10) = "<address*>" Then
                             ckIP.Checked = False
                             address = Trim(line)
                             address = Replace(address, "<address*>", "")
@@ -123,7 +123,7 @@ Partial Public Class Form1
                         End If
 
 
-                        If Left(line, 8) = "<subnet>" Then
+                        If Strings.Left(line, 8) = "<subnet>" Then
                             ckIP.Checked = True
                             subnet = Trim(line)
                             subnet = Replace(subnet, "<subnet>", "")
@@ -132,7 +132,7 @@ Partial Public Class Form1
                             txtSubnet.Text = subnet
                         End If
 
-                        If Left(line, 9) = "<subnet*>" Then
+                        If Strings.Left(line, 9) = "<subnet*>" Then
                             ckIP.Checked = False
                             subnet = Trim(line)
                             subnet = Replace(subnet, "<subnet*>", "")
@@ -142,7 +142,7 @@ Partial Public Class Form1
                         End If
 
 
-                        If Left(line, 9) = "<gateway>" Then
+                        If Strings.Left(line, 9) = "<gateway>" Then
                             ckIP.Checked = True
                             gateway = Trim(line)
                             gateway = Replace(gateway, "<gateway>", "")
@@ -151,7 +151,7 @@ Partial Public Class Form1
                             txtGateway.Text = gateway
                         End If
 
-                        If Left(line, 10) = "<gateway*>" Then
+                        If Strings.Left(line, 10) = "<gateway*>" Then
                             ckIP.Checked = False
                             gateway = Trim(line)
                             gateway = Replace(gateway, "<gateway*>", "")
@@ -163,7 +163,7 @@ Partial Public Class Form1
 
                         ' The name server and the path settings below fill their text boxes only
                         ' and never touch ckIP.
-                        If Left(line, 12) = "<nameserver>" Then
+                        If Strings.Left(line, 12) = "<nameserver>" Then
                             nameserver = Trim(line)
                             nameserver = Replace(nameserver, "<nameserver>", "")
                             nameserver = Replace(nameserver, "</nameserver>", "")
@@ -172,7 +172,7 @@ Partial Public Class Form1
                         End If
 
 
-                        If Left(line, 11) = "<playlists>" Then
+                        If Strings.Left(line, 11) = "<playlists>" Then
                             playlists = Trim(line)
                             playlists = Replace(playlists, "<playlists>", "")
                             playlists = Replace(playlists, "</playlists>", "")
@@ -180,7 +180,7 @@ Partial Public Class Form1
                             txtplaylists.Text = playlists
                         End If
 
-                        If Left(line, 12) = "<thumbnails>" Then
+                        If Strings.Left(line, 12) = "<thumbnails>" Then
                             thumbnails = Trim(line)
                             thumbnails = Replace(thumbnails, "<thumbnails>", "")
                             thumbnails = Replace(thumbnails, "</thumbnails>", "")
@@ -188,7 +188,7 @@ Partial Public Class Form1
                             txtthumbnails.Text = thumbnails
                         End If
 
-                        If Left(line, 11) = "<bookmarks>" Then
+                        If Strings.Left(line, 11) = "<bookmarks>" Then
                             bookmarks = Trim(line)
                             bookmarks = Replace(bookmarks, "<bookmarks>", "")
                             bookmarks = Replace(bookmarks, "</bookmarks>", "")
@@ -196,7 +196,7 @@ Partial Public Class Form1
                             txtbookmarks.Text = bookmarks
                         End If
 
-                        If Left(line, 6) = "<imdb>" Then
+                        If Strings.Left(line, 6) = "<imdb>" Then
                             imdb = Trim(line)
                             imdb = Replace(imdb, "<imdb>", "")
                             imdb = Replace(imdb, "</imdb>", "")
@@ -204,7 +204,7 @@ Partial Public Class Form1
                             txtIMDB.Text = imdb
                         End If
 
-                        If Left(line, 6) = "<home>" Then
+                        If Strings.Left(line, 6) = "<home>" Then
                             home = Trim(line)
                             home = Replace(home, "<home>", "")
                             home = Replace(home, "</home>", "")
@@ -242,17 +242,17 @@ Partial Public Class Form1
                                 line = LCase(Replace(Trim(line), vbTab, ""))
                                 ' Tags are tested by prefix, so each of name, url and cachesize
                                 ' may appear in any order inside a share.
-                                If Left(line, 6) = "<name>" Then
+                                If Strings.Left(line, 6) = "<name>" Then
                                     nameTemp = Replace(Trim(line), vbTab, "")
                                     nameTemp = Replace(nameTemp, "<name>", "")
                                     nameTemp = Replace(nameTemp, "</name>", "")
                                 End If
-                                If Left(line, 5) = "<url>" Then
+                                If Strings.Left(line, 5) = "<url>" Then
                                     urlTemp = Replace(Trim(line), vbTab, "")
                                     urlTemp = Replace(urlTemp, "<url>", "")
                                     urlTemp = Replace(urlTemp, "</url>", "")
                                 End If
-                                If Left(line, 11) = "<cachesize>" Then
+                                If Strings.Left(line, 11) = "<cachesize>" Then
                                     cache = Replace(Trim(line), vbTab, "")
                                     cache = Replace(cache, "<cachesize>", "")
                                     cache = Replace(cache, "</cachesize>", "")
@@ -299,17 +299,17 @@ Partial Public Class Form1
                             Do
                                 line = objReader.ReadLine
                                 line = LCase(Replace(Trim(line), vbTab, ""))
-                                If Left(line, 6) = "<name>" Then
+                                If Strings.Left(line, 6) = "<name>" Then
                                     videoName = Replace(Trim(line), vbTab, "")
                                     videoName = Replace(videoName, "<name>", "")
                                     videoName = Replace(videoName, "</name>", "")
                                 End If
-                                If Left(line, 5) = "<url>" Then
+                                If Strings.Left(line, 5) = "<url>" Then
                                     videoUrl = Replace(Trim(line), vbTab, "")
                                     videoUrl = Replace(videoUrl, "<url>", "")
                                     videoUrl = Replace(videoUrl, "</url>", "")
                                 End If
-                                If Left(line, 11) = "<cachesize>" Then
+                                If Strings.Left(line, 11) = "<cachesize>" Then
                                     videoCache = Replace(Trim(line), vbTab, "")
                                     videoCache = Replace(videoCache, "<cachesize>", "")
                                     videoCache = Replace(videoCache, "</cachesize>", "")
@@ -351,18 +351,18 @@ Partial Public Class Form1
                             Do
                                 line = objReader.ReadLine
                                 line = LCase(Replace(Trim(line), vbTab, ""))
-                                If Left(line, 6) = "<name>" Then
+                                If Strings.Left(line, 6) = "<name>" Then
                                     pictureName = Replace(Trim(line), vbTab, "")
                                     pictureName = Replace(pictureName, "<name>", "")
                                     pictureName = Replace(pictureName, "</name>", "")
                                 End If
-                                If Left(line, 5) = "<url>" Then
+                                If Strings.Left(line, 5) = "<url>" Then
                                     pictureUrl = Replace(Trim(line), vbTab, "")
                                     pictureUrl = Replace(pictureUrl, "<url>", "")
                                     pictureUrl = Replace(pictureUrl, "</url>", "")
                                 End If
 
-                                If Left(line, 11) = "<cachesize>" Then
+                                If Strings.Left(line, 11) = "<cachesize>" Then
                                     pictureCache = Replace(Trim(line), vbTab, "")
                                     pictureCache = Replace(pictureCache, "<cachesize>", "")
                                     pictureCache = Replace(pictureCache, "</cachesize>", "")
@@ -395,12 +395,12 @@ Partial Public Class Form1
                             Do
                                 line = objReader.ReadLine
                                 line = LCase(Replace(Trim(line), vbTab, ""))
-                                If Left(line, 6) = "<name>" Then
+                                If Strings.Left(line, 6) = "<name>" Then
                                     appName = Replace(Trim(line), vbTab, "")
                                     appName = Replace(appName, "<name>", "")
                                     appName = Replace(appName, "</name>", "")
                                 End If
-                                If Left(line, 5) = "<url>" Then
+                                If Strings.Left(line, 5) = "<url>" Then
                                     appUrl = Replace(Trim(line), vbTab, "")
                                     appUrl = Replace(appUrl, "<url>", "")
                                     appUrl = Replace(appUrl, "</url>", "")
@@ -431,13 +431,13 @@ Partial Public Class Form1
                             Do
                                 line = objReader.ReadLine
                                 line = LCase(Replace(Trim(line), vbTab, ""))
-                                If Left(line, 6) = "<name>" Then
+                                If Strings.Left(line, 6) = "<name>" Then
                                     bookmarkName = Replace(Trim(line), vbTab, "")
                                     bookmarkName = Replace(bookmarkName, "<name>", "")
                                     bookmarkName = Replace(bookmarkName, "</name>", "")
                                 End If
                                 ' The path value fills the "Path" column of the bookmarks table.
-                                If Left(line, 6) = "<path>" Then
+                                If Strings.Left(line, 6) = "<path>" Then
                                     path = Replace(Trim(line), vbTab, "")
                                     path = Replace(path, "<path>", "")
                                     path = Replace(path, "</path>", "")
@@ -463,11 +463,11 @@ Partial Public Class Form1
                 ' The Do loop reads before testing, so the "<extensions>" line itself is never
                 ' parsed as a value. The loop ends on "</extensions>", which matches none of the
                 ' tests that follow.
-                If LCase(Left(Trim(line), 12)) = "<extensions>" Then
+                If LCase(Strings.Left(Trim(line), 12)) = "<extensions>" Then
                     Do
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
-                        If Left(line, 7) = "<music>" Then
+                        If Strings.Left(line, 7) = "<music>" Then
                             extensions = Replace(Trim(line), vbTab, "")
                             extensions = Replace(extensions, "<music>", "")
                             extensions = Replace(extensions, "</music>", "")
@@ -488,7 +488,7 @@ Partial Public Class Form1
                             If extensions.IndexOf("mp3") > "-1" Then chlbMusic.SetItemChecked(8, True)
                             If extensions.IndexOf("m3u") > "-1" Then chlbMusic.SetItemChecked(9, True)
                         End If
-                        If Left(line, 8) = "<videos>" Then
+                        If Strings.Left(line, 8) = "<videos>" Then
                             extensions = Replace(Trim(line), vbTab, "")
                             extensions = Replace(extensions, "<videos>", "")
                             extensions = Replace(extensions, "</videos>", "")
@@ -514,7 +514,7 @@ Partial Public Class Form1
                             If extensions.IndexOf("mpg") > "-1" Then chlbvideos.SetItemChecked(19, True)
                             If extensions.IndexOf("mpeg") > "-1" Then chlbvideos.SetItemChecked(20, True)
                         End If
-                        If Left(line, 10) = "<pictures>" Then
+                        If Strings.Left(line, 10) = "<pictures>" Then
                             extensions = Replace(Trim(line), vbTab, "")
                             extensions = Replace(extensions, "<pictures>", "")
                             extensions = Replace(extensions, "</pictures>", "")
@@ -538,35 +538,35 @@ Partial Public Class Form1
                 ' These single-line settings are tested on every line outside the section blocks,
                 ' so their place in the file does not matter. The text between the tags is copied
                 ' as is, already lowercased.
-                If LCase(Left(Trim(line), 11)) = "<dashboard>" Then
+                If LCase(Strings.Left(Trim(line), 11)) = "<dashboard>" Then
                     dashboard = Replace(Trim(line), vbTab, "")
                     dashboard = Replace(dashboard, "<dashboard>", "")
                     dashboard = Replace(dashboard, "</dashboard>", "")
                     txtdashboard.Text = dashboard
                 End If
 
-                If LCase(Left(Trim(line), 14)) = "<shutdowntime>" Then
+                If LCase(Strings.Left(Trim(line), 14)) = "<shutdowntime>" Then
                     shutdowntime = Replace(Trim(line), vbTab, "")
                     shutdowntime = Replace(shutdowntime, "<shutdowntime>", "")
                     shutdowntime = Replace(shutdowntime, "</shutdowntime>", "")
                     txtshutdowntime.Text = shutdowntime
                 End If
 
-                If LCase(Left(Trim(line), 13)) = "<sensitivity>" Then
+                If LCase(Strings.Left(Trim(line), 13)) = "<sensitivity>" Then
                     sensitivity = Replace(Trim(line), vbTab, "")
                     sensitivity = Replace(sensitivity, "<sensitivity>", "")
                     sensitivity = Replace(sensitivity, "</sensitivity>", "")
                     txtsensitivity.Text = sensitivity
                 End If
 
-                If LCase(Left(Trim(line), 11)) = "<xnsbuffer>" Then
+                If LCase(Strings.Left(Trim(line), 11)) = "<xnsbuffer>" Then
                     xnsbuffer = Replace(Trim(line), vbTab, "")
                     xnsbuffer = Replace(xnsbuffer, "<xnsbuffer>", "")
                     xnsbuffer = Replace(xnsbuffer, "</xnsbuffer>", "")
                     txtxnsbuffer.Text = xnsbuffer
                 End If
 
-                If LCase(Left(Trim(line), 12)) = "<resolution>" Then
+                If LCase(Strings.Left(Trim(line), 12)) = "<resolution>" Then
                     resolution = Replace(Trim(line), vbTab, "")
                     resolution = Replace(resolution, "<resolution>", "")
                     resolution = Replace(resolution, "</resolution>", "")
@@ -594,7 +594,7 @@ Partial Public Class Form1
 
                 ' The plain tag checks cklang and the starred form below unchecks it. Whichever
                 ' appears last in the file wins.
-                If LCase(Left(Trim(line), 10)) = "<language>" Then
+                If LCase(Strings.Left(Trim(line), 10)) = "<language>" Then
                     cklang.Checked = True
                     language = Replace(Trim(line), vbTab, "")
                     language = Replace(language, "<language>", "")
@@ -658,7 +658,7 @@ Partial Public Class Form1
 
                 ' The starred form loads the same language but unchecks cklang. This mapping must
                 ' stay in step with the one above.
-                If LCase(Left(Trim(line), 11)) = "<language*>" Then
+                If LCase(Strings.Left(Trim(line), 11)) = "<language*>" Then
                     cklang.Checked = False
                     language = Replace(Trim(line), vbTab, "")
                     language = Replace(language, "<language*>", "")
@@ -717,7 +717,7 @@ Partial Public Class Form1
                     End Select
                 End If
 
-                If LCase(Left(Trim(line), 18)) = "<subtitleencoding>" Then
+                If LCase(Strings.Left(Trim(line), 18)) = "<subtitleencoding>" Then
                     subtitleencoding = Replace(Trim(line), vbTab, "")
                     subtitleencoding = Replace(subtitleencoding, "<subtitleencoding>", "")
                     subtitleencoding = Replace(subtitleencoding, "</subtitleencoding>", "")
@@ -726,7 +726,7 @@ Partial Public Class Form1
                     txtsubtitleencoding.Text = UCase(subtitleencoding)
                 End If
 
-                If LCase(Left(Trim(line), 14)) = "<usettfuifont>" Then
+                If LCase(Strings.Left(Trim(line), 14)) = "<usettfuifont>" Then
                     usettfuifont = Replace(Trim(line), vbTab, "")
                     usettfuifont = Replace(usettfuifont, "<usettfuifont>", "")
                     usettfuifont = Replace(usettfuifont, "</usettfuifont>", "")
@@ -740,56 +740,56 @@ Partial Public Class Form1
                     End If
                 End If
 
-                If LCase(Left(Trim(line), 13)) = "<screensaver>" Then
+                If LCase(Strings.Left(Trim(line), 13)) = "<screensaver>" Then
                     screensaver = Replace(Trim(line), vbTab, "")
                     screensaver = Replace(screensaver, "<screensaver>", "")
                     screensaver = Replace(screensaver, "</screensaver>", "")
                     txtscreensaver.Text = screensaver
                 End If
 
-                If LCase(Left(Trim(line), 18)) = "<snapstreamserver>" Then
+                If LCase(Strings.Left(Trim(line), 18)) = "<snapstreamserver>" Then
                     snapstreamserver = Replace(Trim(line), vbTab, "")
                     snapstreamserver = Replace(snapstreamserver, "<snapstreamserver>", "")
                     snapstreamserver = Replace(snapstreamserver, "</snapstreamserver>", "")
                     txtsnapstreamserver.Text = snapstreamserver
                 End If
 
-                If LCase(Left(Trim(line), 16)) = "<snapstreamuser>" Then
+                If LCase(Strings.Left(Trim(line), 16)) = "<snapstreamuser>" Then
                     snapstreamuser = Replace(Trim(line), vbTab, "")
                     snapstreamuser = Replace(snapstreamuser, "<snapstreamuser>", "")
                     snapstreamuser = Replace(snapstreamuser, "</snapstreamuser>", "")
                     txtsnapstreamuser.Text = snapstreamuser
                 End If
 
-                If LCase(Left(Trim(line), 10)) = "<precache>" Then
+                If LCase(Strings.Left(Trim(line), 10)) = "<precache>" Then
                     precache = Replace(Trim(line), vbTab, "")
                     precache = Replace(precache, "<precache>", "")
                     precache = Replace(precache, "</precache>", "")
                     txtprecache.Text = precache
                 End If
 
-                If LCase(Left(Trim(line), 15)) = "<scrollysuffix>" Then
+                If LCase(Strings.Left(Trim(line), 15)) = "<scrollysuffix>" Then
                     scrollysuffix = Replace(Trim(line), vbTab, "")
                     scrollysuffix = Replace(scrollysuffix, "<scrollysuffix>", "")
                     scrollysuffix = Replace(scrollysuffix, "</scrollysuffix>", "")
                     txtscrollysuffix.Text = scrollysuffix
                 End If
 
-                If LCase(Left(Trim(line), 18)) = "<shoutcasttimeout>" Then
+                If LCase(Strings.Left(Trim(line), 18)) = "<shoutcasttimeout>" Then
                     shoutcasttimeout = Replace(Trim(line), vbTab, "")
                     shoutcasttimeout = Replace(shoutcasttimeout, "<shoutcasttimeout>", "")
                     shoutcasttimeout = Replace(shoutcasttimeout, "</shoutcasttimeout>", "")
                     txtshoutcasttimeout.Text = shoutcasttimeout
                 End If
 
-                If LCase(Left(Trim(line), 15)) = "<recordingpath>" Then
+                If LCase(Strings.Left(Trim(line), 15)) = "<recordingpath>" Then
                     recordingpath = Replace(Trim(line), vbTab, "")
                     recordingpath = Replace(recordingpath, "<recordingpath>", "")
                     recordingpath = Replace(recordingpath, "</recordingpath>", "")
                     txtrecordingpath.Text = recordingpath
                 End If
 
-                If LCase(Left(Trim(line), 16)) = "<autolaunchxbox>" Then
+                If LCase(Strings.Left(Trim(line), 16)) = "<autolaunchxbox>" Then
                     autolaunchxbox = Replace(Trim(line), vbTab, "")
                     autolaunchxbox = Replace(autolaunchxbox, "<autolaunchxbox>", "")
                     autolaunchxbox = Replace(autolaunchxbox, "</autolaunchxbox>", "")
@@ -802,7 +802,7 @@ Partial Public Class Form1
                     End If
                 End If
 
-                If LCase(Left(Trim(line), 15)) = "<autolaunchdvd>" Then
+                If LCase(Strings.Left(Trim(line), 15)) = "<autolaunchdvd>" Then
                     autolaunchdvd = Replace(Trim(line), vbTab, "")
                     autolaunchdvd = Replace(autolaunchdvd, "<autolaunchdvd>", "")
                     autolaunchdvd = Replace(autolaunchdvd, "</autolaunchdvd>", "")
@@ -814,7 +814,7 @@ Partial Public Class Form1
 
                 End If
 
-                If LCase(Left(Trim(line), 16)) = "<autolaunchcdda>" Then
+                If LCase(Strings.Left(Trim(line), 16)) = "<autolaunchcdda>" Then
                     autolaunchcdda = Replace(Trim(line), vbTab, "")
                     autolaunchcdda = Replace(autolaunchcdda, "<autolaunchcdda>", "")
                     autolaunchcdda = Replace(autolaunchcdda, "</autolaunchcdda>", "")

@@ -26,7 +26,7 @@ Partial Public Class Form1
     ''' new object, and setting it to Nothing leaves them unattached. It is Private, so unlike the
     ''' Friend controls it cannot be reached from elsewhere in the assembly.
     ''' </summary>
-    Private WithEvents WebVerCheck As DevPower.Net.WebVersionCheck
+    Private WithEvents WebVerCheck As New DevPower.Net.WebVersionCheck
     Friend WithEvents tbBookmarks As System.Windows.Forms.TabPage
     Friend WithEvents tbMusic As System.Windows.Forms.TabPage
     Friend WithEvents tbPictures As System.Windows.Forms.TabPage
