@@ -6,10 +6,11 @@ Public Class DirectoryListBox
 #Region "Members"
 
     Private mstrDirectoryPath As String
-    Private mfb As New System.Windows.Forms.Design.FolderNameEditor.FolderBrowser
+    Private mfb As New System.Windows.Forms.FolderBrowserDialog
     Public Description As String
     ''' <summary>
-    ''' Left unset, this is zero, which starts the browser at Desktop.
+    ''' Kept for callers; FolderBrowserDialog has no root for every folder listed here (such as
+    ''' NetworkNeighborhood), so the dialog does not use it, nor Style.
     ''' </summary>
     Public StartLocation As FolderBrowserFolder
     Public Style As FolderBrowserStyles
@@ -74,7 +75,7 @@ Public Class DirectoryListBox
         Dim ret As DialogResult = mfb.ShowDialog()
         ' This is read after every close, cancelled or not, so callers should check the returned
         ' result before trusting DirectoryPath.
-        mstrDirectoryPath = mfb.DirectoryPath
+        mstrDirectoryPath = mfb.SelectedPath
         Return ret
 
     End Function
@@ -83,9 +84,7 @@ Public Class DirectoryListBox
     ''' Initializes the dialog.
     ''' </summary>
     ''' <param name="fb">The FB.</param>
-    Protected Overloads Sub InitializeDialog(ByVal fb As Windows.Forms.Design.FolderNameEditor.FolderBrowser)
-        fb.StartLocation = Me.StartLocation
-        fb.Style = Me.Style
+    Protected Overloads Sub InitializeDialog(ByVal fb As System.Windows.Forms.FolderBrowserDialog)
         fb.Description = Me.Description
     End Sub
 

@@ -47,10 +47,25 @@ Public Class XmlConfig
   End Sub
 
   Public Sub LoadWindowState(ByVal form As Form)
+    Dim root As XmlElement = m_XmlConfig.DocumentElement
+    If Not root.HasAttribute(XmlConfigAttrWindowLeft) Then Exit Sub
+    form.StartPosition = FormStartPosition.Manual
+    form.Bounds = New Rectangle(Convert.ToInt32(root.GetAttribute(XmlConfigAttrWindowLeft)), Convert.ToInt32(root.GetAttribute(XmlConfigAttrWindowTop)), Convert.ToInt32(root.GetAttribute(XmlConfigAttrWindowWidth)), Convert.ToInt32(root.GetAttribute(XmlConfigAttrWindowHeight)))
+    If root.HasAttribute(XmlConfigAttrWindowState) Then
+      form.WindowState = CType([Enum].Parse(GetType(FormWindowState), root.GetAttribute(XmlConfigAttrWindowState)), FormWindowState)
+    End If
   End Sub
 
   Public Sub SaveWindowState(ByVal form As Form, ByVal includeState As Boolean)
-
+    Dim root As XmlElement = m_XmlConfig.DocumentElement
+    ' A maximized or minimized form keeps its normal place and size in RestoreBounds.
+    Dim bounds As Rectangle = form.Bounds
+    If form.WindowState <> FormWindowState.Normal Then bounds = form.RestoreBounds
+    root.SetAttribute(XmlConfigAttrWindowLeft, bounds.Left.ToString)
+    root.SetAttribute(XmlConfigAttrWindowTop, bounds.Top.ToString)
+    root.SetAttribute(XmlConfigAttrWindowWidth, bounds.Width.ToString)
+    root.SetAttribute(XmlConfigAttrWindowHeight, bounds.Height.ToString)
+    If includeState Then root.SetAttribute(XmlConfigAttrWindowState, form.WindowState.ToString)
   End Sub
 
   Public Function GetFtpSites() As XmlNodeList
@@ -83,7 +98,7 @@ Public Class XmlConfig
     Set(ByVal value As String)
       m_XmlConfig.DocumentElement.SetAttribute(XmlConfigAttrLastConnection, value)
       Dim site As XmlElement = m_XmlConfig.SelectSingleNode("/" & XmlConfigElemRoot & "/" & XmlConfigElemFtpSite + "[@name=""" + value + """]")
-      site.SetAttribute(XmlConfigAttrLastUsed, DateTime.Now.ToString("yyyy-MM-dd") + "T" + DateTime.Now.ToString("HH:mm:ss"))
+      If site IsNot Nothing Then site.SetAttribute(XmlConfigAttrLastUsed, DateTime.Now.ToString("yyyy-MM-dd") + "T" + DateTime.Now.ToString("HH:mm:ss"))
     End Set
   End Property
 
