@@ -1,0 +1,123 @@
+Imports System.Xml
+Imports XBuMPed
+
+Public Class ConfigTests
+
+    <Fact>
+    Public Sub SavedConfigComesBackOnOpenAndNewBringsBackTheDefaults()
+        WithForm(Sub(form)
+                     Dim file As String = Path.Combine(Environment.CurrentDirectory, "config.xml")
+                     form.ckIP.Checked = True
+                     form.txtaddress.Text = "10.0.0.7"
+                     form.cklang.Checked = True
+                     form.cmblanguage.SelectedIndex = 8
+                     form.cmbScreen.SelectedIndex = 2
+                     form.chlbMusic.SetItemChecked(6, False)
+                     form.txthome.Text = "e:\apps\player\"
+                     form.txtdashboard.Text = "Dash.xbe"
+                     form.DTMusic.Rows.Add("Jazz", "smb://box/jazz", "256")
+                     form.DTPictures.Rows.Add("photos", "smb://box/photos")
+                     form.DTVideo.Rows.Add("films", "smb://box/films", "1024")
+                     form.DTApps.Rows.Add("emu", "f:\apps\emu\default.xbe")
+                     form.DTBookmarks.Rows.Add("news", "http://news.example/")
+                     Answering(Sub() form.mnuSaveFile.PerformClick(), FileName(file, "Save"))
+
+                     form.mnuNew.PerformClick()
+                     AssertDefaults(form)
+
+                     Answering(Sub() form.mnuOpen.PerformClick(), FileName(file, "Open"))
+                     Assert.True(form.ckIP.Checked)
+                     Assert.Equal("10.0.0.7", form.txtaddress.Text)
+                     Assert.True(form.cklang.Checked)
+                     Assert.Equal(8, form.cmblanguage.SelectedIndex)
+                     Assert.Equal(2, form.cmbScreen.SelectedIndex)
+                     Assert.False(form.chlbMusic.GetItemChecked(6))
+                     Assert.Equal(9, form.chlbMusic.CheckedItems.Count)
+                     Assert.Equal("e:\apps\player\", form.txthome.Text)
+                     Assert.Equal("dash.xbe", form.txtdashboard.Text)
+                     Assert.Equal("UTF-8", form.txtsubtitleencoding.Text)
+                     Assert.Equal({"jazz", "smb://box/jazz", "256"}, form.DTMusic.Rows(0).ItemArray)
+                     Assert.Equal({"photos", "smb://box/photos", DBNull.Value}, form.DTPictures.Rows(0).ItemArray)
+                     Assert.Equal({"films", "smb://box/films", "1024"}, form.DTVideo.Rows(0).ItemArray)
+                     Assert.Equal({"emu", "f:\apps\emu\default.xbe"}, form.DTApps.Rows(0).ItemArray)
+                     Assert.Equal({"news", "http://news.example/"}, form.DTBookmarks.Rows(0).ItemArray)
+                     Assert.Equal(5, form.DSConfig.Tables.Cast(Of DataTable)().Sum(Function(t) t.Rows.Count))
+
+                     form.mnuNew.PerformClick()
+                     AssertDefaults(form)
+                 End Sub)
+    End Sub
+
+    Private Sub AssertDefaults(ByVal form As Form1)
+        Assert.Equal("f:\apps\xbplayer\", form.txthome.Text)
+        Assert.Equal("evoxdash.xbe", form.txtdashboard.Text)
+        Assert.False(form.ckIP.Checked)
+        Assert.Equal(0, form.cmblanguage.SelectedIndex)
+        Assert.Equal(10, form.chlbMusic.CheckedItems.Count)
+        Assert.Equal(0, form.DSConfig.Tables.Cast(Of DataTable)().Sum(Function(t) t.Rows.Count))
+    End Sub
+
+    <Fact>
+    Public Sub CutFileIsWrittenForExactlyOneCheckedPartition()
+        WithForm(Sub(form)
+                     Dim file As String = Path.Combine(Environment.CurrentDirectory, "xbplayer.cut")
+                     form.TabControl1.SelectedTab = form.tbOther
+                     form.txtmapcut.Text = "apps\xbplayer\xbplayer.xbe"
+                     Dim texts As List(Of String) = Answering(Sub() form.btnSaveCut.PerformClick(), Press("OK"))
+                     Assert.Contains("at least one partition", texts(0))
+
+                     form.clbMapcut.SetItemChecked(0, True)
+                     form.clbMapcut.SetItemChecked(3, True)
+                     texts = Answering(Sub() form.btnSaveCut.PerformClick(), Press("OK"))
+                     Assert.Contains("only one partition", texts(0))
+                     Assert.False(IO.File.Exists(file))
+
+                     form.clbMapcut.SetItemChecked(0, False)
+                     Answering(Sub() form.btnSaveCut.PerformClick(), FileName(file, "Save"))
+                     Dim cut As New XmlDocument
+                     cut.Load(file)
+                     Assert.Equal("Harddisk0\Partition6\apps\xbplayer\xbplayer.xbe", cut.SelectSingleNode("/shortcut/path").InnerText)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExplorerIsShownByItsButtonsAndHiddenByClose()
+        WithForm(Sub(form)
+                     form.Button5.PerformClick()
+                     Assert.Equal(1, form.TabControl1.SelectedIndex)
+                     Assert.True(form.GroupExplorer.Visible)
+                     ClickToolbar(form, form.btnRemoteExit)
+                     Assert.False(form.GroupExplorer.Visible)
+                     form.Button4.PerformClick()
+                     Assert.True(form.GroupExplorer.Visible)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MusicFolderButtonPutsThePickedFolderInThePathBox()
+        WithForm(Sub(form)
+                     Dim share As String = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "Music Share")).FullName
+                     form.TabControl1.SelectedTab = form.tbMusic
+                     Application.DoEvents()
+                     Answering(Sub() form.Button1.PerformClick(), PickFolder(share))
+                     Assert.Equal(share.Replace("\", "/"), form.txtMusicPath.Text)
+                     Answering(Sub() form.Button1.PerformClick(), Press("Cancel"))
+                     Assert.Equal(share, form.txtMusicPath.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheVersionAndOkClosesIt()
+        Dim shown As String = Nothing
+        WithForm(Sub(form)
+                     Answering(Sub() form.mnuabout.PerformClick(),
+                               Sub(dialog)
+                                   shown = String.Join(" ", Controls(Of Label)(dialog).Select(Function(l) l.Text))
+                                   Press("OK")(dialog)
+                               End Sub)
+                     Assert.Equal(1, Application.OpenForms.Count)
+                 End Sub)
+        Assert.Contains(GetType(Form1).Assembly.GetName().Version.ToString(), shown)
+    End Sub
+
+End Class
