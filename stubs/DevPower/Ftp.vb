@@ -91,9 +91,12 @@ Public Class Ftp
         End Get
     End Property
 
+    ''' <summary>
+    ''' Logged on. A connection that the server dropped is noticed at the next operation.
+    ''' </summary>
     Public ReadOnly Property IsConnected As Boolean
         Get
-            Return m_Client IsNot Nothing AndAlso m_Client.IsConnected
+            Return m_Client IsNot Nothing
         End Get
     End Property
 
@@ -114,7 +117,7 @@ Public Class Ftp
     End Property
 
     ''' <summary>
-    ''' Logs on, raises LoggedOn, then RemoteDirectoryChanged with the remote folder.
+    ''' Logs on, raises RemoteDirectoryChanged with the remote folder, then LoggedOn.
     ''' </summary>
     Public Sub Connect(ByVal server As String, ByVal user As String, ByVal password As String, ByVal port As Integer, ByVal passive As Boolean)
         Me.Server = server
@@ -128,8 +131,8 @@ Public Class Ftp
         client.Config.DataConnectionType = If(passive, FtpDataConnectionType.PASV, FtpDataConnectionType.PORT)
         client.Connect()
         m_Client = client
-        RaiseEvent ConnectionState(Me, New ConnectionStateEventArgs(ConnectionStatus.LoggedOn))
         RaiseEvent RemoteDirectoryChanged(Me, New DirectoryChangedEventArgs(CD))
+        RaiseEvent ConnectionState(Me, New ConnectionStateEventArgs(ConnectionStatus.LoggedOn))
     End Sub
 
     ''' <summary>
