@@ -58,3 +58,49 @@ Friend Class FtpServer
     End Sub
 
 End Class
+
+''' <summary>
+''' A small HTTP server on 127.0.0.1, made the web proxy while it runs, so that every request of
+''' the program comes here: it answers with Body, or 404 while Body is Nothing.
+''' </summary>
+Friend Class VersionServer
+    Implements IDisposable
+
+    Public Body As String
+    Public Request As String
+    Private ReadOnly m_Listener As New TcpListener(IPAddress.Loopback, 0)
+    Private ReadOnly m_Proxy As IWebProxy = WebRequest.DefaultWebProxy
+
+    Public Sub New()
+        m_Listener.Start()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(m_Listener.LocalEndpoint, IPEndPoint).Port)
+        Dim thread As New Thread(AddressOf Serve) With {.IsBackground = True}
+        thread.Start()
+    End Sub
+
+    Private Sub Serve()
+        Try
+            Do
+                Using client As TcpClient = m_Listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
+                    Dim reader As New StreamReader(stream)
+                    Request = reader.ReadLine()
+                    While reader.ReadLine() <> ""
+                    End While
+                    Dim content As Byte() = Text.Encoding.UTF8.GetBytes(If(Body, "not found"))
+                    Dim head As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 " & If(Body Is Nothing, "404 Not Found", "200 OK") & vbCrLf &
+                                                                    "Content-Type: text/xml" & vbCrLf & "Content-Length: " & content.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                    stream.Write(head, 0, head.Length)
+                    stream.Write(content, 0, content.Length)
+                End Using
+            Loop
+        Catch ex As SocketException
+        Catch ex As ObjectDisposedException
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WebRequest.DefaultWebProxy = m_Proxy
+        m_Listener.Stop()
+    End Sub
+
+End Class
