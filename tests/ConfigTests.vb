@@ -9,7 +9,7 @@ Public Class ConfigTests
                      Dim file As String = Path.Combine(Environment.CurrentDirectory, "config.xml")
                      form.ckIP.Checked = True
                      form.txtaddress.Text = "10.0.0.7"
-                     form.cklang.Checked = True
+                     form.cklang.Checked = False
                      form.cmblanguage.SelectedIndex = 8
                      form.cmbScreen.SelectedIndex = 2
                      form.chlbMusic.SetItemChecked(6, False)
@@ -28,7 +28,7 @@ Public Class ConfigTests
                      Answering(Sub() form.mnuOpen.PerformClick(), FileName(file, "Open"))
                      Assert.True(form.ckIP.Checked)
                      Assert.Equal("10.0.0.7", form.txtaddress.Text)
-                     Assert.True(form.cklang.Checked)
+                     Assert.False(form.cklang.Checked)
                      Assert.Equal(8, form.cmblanguage.SelectedIndex)
                      Assert.Equal(2, form.cmbScreen.SelectedIndex)
                      Assert.False(form.chlbMusic.GetItemChecked(6))
@@ -45,6 +45,34 @@ Public Class ConfigTests
 
                      form.mnuNew.PerformClick()
                      AssertDefaults(form)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenReadsStarredTagsMapsAndExtensionLists()
+        WithForm(Sub(form)
+                     Dim file As String = Path.Combine(Environment.CurrentDirectory, "player.xml")
+                     IO.File.WriteAllText(file, String.Join(vbLf,
+                        "<configuration>", "<media>",
+                        "<map>X:,Harddisk0\Partition3</map>",
+                        "<local>", "<address*>192.168.0.9</address*>", "<home>F:\Apps\XBMP\</home>", "</local>",
+                        "<videos>", "</videos>", "<pictures>", "</pictures>",
+                        "<extensions>", "<pictures>jpg|tiff</pictures>", "<videos>avi</videos>", "</extensions>",
+                        "<language>41</language>", "<resolution>7</resolution>", "<usettfuifont>true</usettfuifont>", "<autolaunchdvd>false</autolaunchdvd>",
+                        "</media>", "</configuration>"))
+                     form.ckIP.Checked = True
+                     Answering(Sub() form.mnuOpen.PerformClick(), FileName(file, "Open"))
+                     Assert.Equal({0, 2, 3, 4}, form.clbMap.CheckedIndices.Cast(Of Integer)())
+                     Assert.False(form.ckIP.Checked)
+                     Assert.Equal("192.168.0.9", form.txtaddress.Text)
+                     Assert.Equal("f:\apps\xbmp\", form.txthome.Text)
+                     Assert.Equal({1, 7}, form.chlbPictures.CheckedIndices.Cast(Of Integer)())
+                     Assert.Equal({15}, form.chlbvideos.CheckedIndices.Cast(Of Integer)())
+                     Assert.True(form.cklang.Checked)
+                     Assert.Equal(18, form.cmblanguage.SelectedIndex)
+                     Assert.Equal(6, form.cmbScreen.SelectedIndex)
+                     Assert.Equal(1, form.cmbusettfuifont.SelectedIndex)
+                     Assert.Equal(0, form.cmbAutoLaunchDVD.SelectedIndex)
                  End Sub)
     End Sub
 

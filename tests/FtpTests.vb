@@ -57,14 +57,20 @@ Public Class FtpTests
                                        connect.txtPort.Text = server.Port.ToString()
                                        connect.txtPassword.Text = ""
                                        okFor.Add(connect.cmdOK.Enabled)
-                                       connect.txtPassword.Text = "xbox"
+                                       connect.txtPassword.Text = "wrong"
                                        okFor.Add(connect.cmdOK.Enabled)
                                        Press("OK")(dialog)
                                    End Sub,
-                                   Press("No"))
+                                   Press("No"), Press("OK"))
                          Assert.Equal({False, False, True}, okFor)
+                         Assert.StartsWith("Connection failed", form.general.Text)
+                         Assert.Equal(0, form.lvRemote.Items.Count)
+
+                         Connect(form, server)
                          Assert.Equal("C,E,F", Listed(form))
                          Assert.Equal("Connected to 127.0.0.1", form.Ftp_connection.Text)
+                         Dim texts As List(Of String) = Answering(Sub() ClickToolbar(form, form.btnRemoteConnect), Press("OK"))
+                         Assert.StartsWith("Please disconnect from 127.0.0.1", texts(0))
 
                          ClickToolbar(form, form.btnRemoteDisconnect)
                          Assert.Equal(0, form.lvRemote.Items.Count)
@@ -153,6 +159,8 @@ Public Class FtpTests
                          Assert.Equal("games,new.txt", Listed(form))
 
                          [Select](form, "games", "new.txt")
+                         Answering(Sub() ClickToolbar(form, form.btnRemoteDelete), Press("No"))
+                         Assert.Equal(2, Directory.GetFileSystemEntries(drive).Length)
                          Dim texts As List(Of String) = Answering(Sub() ClickToolbar(form, form.btnRemoteDelete), Press("Yes"))
                          Assert.StartsWith("Are you sure", texts(0))
                          Assert.Empty(Directory.GetFileSystemEntries(drive))
@@ -190,6 +198,13 @@ Public Class FtpTests
         Using server As New FtpServer
             WithForm(Sub(form)
                          Dim state As String = Nothing
+                         Connect(form, server)
+                         server.Stop()
+                         Answering(Sub() Raise(form.lvRemote, "OnKeyUp", New KeyEventArgs(Keys.F5)), Press("No"))
+                         Assert.Equal(0, form.lvRemote.Items.Count)
+                         Assert.True(form.btnRemoteConnect.Enabled)
+
+                         server.Start()
                          Connect(form, server)
                          server.Stop()
                          Dim texts As List(Of String) = Answering(Sub() Raise(form.lvRemote, "OnKeyUp", New KeyEventArgs(Keys.F5)),

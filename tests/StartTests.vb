@@ -5,7 +5,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainShowsTheWindowWithItsDefaultsAndFileCloseSavesFtpInfo()
-        Dim tabs As String = Nothing, mapped As String = Nothing, ftpState As String = Nothing, menus As String = Nothing
+        Dim tabs As String = Nothing, mapped As String = Nothing, ftpState As String = Nothing, netState As String = Nothing, menus As String = Nothing
         Dim folder As String = OnUiThread(Sub(dir)
                                               Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
                                               AddHandler timer.Tick, Sub()
@@ -15,6 +15,7 @@ Public Class StartTests
                                                                          tabs = String.Join(",", form.TabControl1.TabPages.Cast(Of TabPage)().Select(Function(p) p.Text))
                                                                          mapped = String.Join(",", form.clbMap.CheckedIndices.Cast(Of Integer)())
                                                                          ftpState = form.Ftp_connection.Text
+                                                                         netState = form.net_connection.Text
                                                                          menus = String.Join(",", form.Menu.MenuItems.Cast(Of MenuItem)().Select(Function(m) m.Text.Replace("&", "")))
                                                                          form.mnuClose.PerformClick()
                                                                      End Sub
@@ -25,6 +26,7 @@ Public Class StartTests
         Assert.Equal("File,Help", menus)
         Assert.Equal("0,2,3", mapped)
         Assert.Equal("Not Connected", ftpState)
+        Assert.Equal(If(New NetUtils().InternetConnected, "Connected to Internet", "Not connected to Internet"), netState)
         Dim saved As New XmlDocument
         saved.Load(Path.Combine(folder, "ftpinfo.xml"))
         Assert.Equal("ftpConfig", saved.DocumentElement.Name)
