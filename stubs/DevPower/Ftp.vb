@@ -25,7 +25,6 @@ Public Class Ftp
 
     Public Enum ListSortOrder
         Ascending
-        Descending
     End Enum
 
     Public Class ConnectionStateEventArgs
@@ -174,27 +173,17 @@ Public Class Ftp
     End Function
 
     ''' <summary>
-    ''' Folders first, then files, each by name.
+    ''' Folders first, then files, each by name (the one order callers ask for).
     ''' </summary>
     Public Function SortList(ByVal list As ArrayList, ByVal order As ListSortOrder) As ArrayList
-        Dim sorted As New ArrayList(list)
-        sorted.Sort(New ListItemComparer(order))
-        Return sorted
+        Dim sorted As New List(Of ListItem)(list.Cast(Of ListItem)())
+        sorted.Sort(Function(a, b)
+                        Dim folderA As Boolean = a.ItemType <> ListItemType.File, folderB As Boolean = b.ItemType <> ListItemType.File
+                        If folderA <> folderB Then Return If(folderA, -1, 1)
+                        Return String.Compare(a.Name, b.Name, StringComparison.OrdinalIgnoreCase)
+                    End Function)
+        Return New ArrayList(sorted)
     End Function
-
-    Private Class ListItemComparer
-        Implements IComparer
-        Private ReadOnly m_Sign As Integer
-        Public Sub New(ByVal order As ListSortOrder)
-            m_Sign = If(order = ListSortOrder.Ascending, 1, -1)
-        End Sub
-        Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-            Dim a As ListItem = CType(x, ListItem), b As ListItem = CType(y, ListItem)
-            Dim folderA As Boolean = a.ItemType <> ListItemType.File, folderB As Boolean = b.ItemType <> ListItemType.File
-            If folderA <> folderB Then Return If(folderA, -1, 1)
-            Return m_Sign * String.Compare(a.Name, b.Name, StringComparison.OrdinalIgnoreCase)
-        End Function
-    End Class
 
     Public Sub MkDir(ByVal name As String)
         Run(Sub() m_Client.CreateDirectory(name))
