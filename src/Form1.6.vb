@@ -104,6 +104,10 @@ Partial Public Class Form1
         clbMap.SetItemChecked(0, True)
         clbMap.SetItemChecked(2, True)
         clbMap.SetItemChecked(3, True)
+        clbMap.SetItemChecked(1, False)
+        clbMap.SetItemChecked(4, False)
+        clbMap.SetItemChecked(5, False)
+        clbMap.SetItemChecked(6, False)
         ckIP.Checked = False
         cmbusettfuifont.SelectedIndex = 0
         cmblanguage.SelectedIndex = 0
@@ -151,6 +155,7 @@ Partial Public Class Form1
         cmbusettfuifont.SelectedIndex = 0
         txtsubtitleencoding.Text = "UTF-8"
         cmblanguage.SelectedIndex = 0
+        txtscrollysuffix.Text = "     |     "
     End Sub
 
     Private Sub mnuClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClose.Click

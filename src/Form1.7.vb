@@ -29,14 +29,6 @@ Partial Public Class Form1
         Dim dialog1, dashboard, shutdowntime, sensitivity, xnsbuffer, resolution, language, subtitleencoding, usettfuifont, screensaver, snapstreamserver, snapstreamuser, precache, scrollysuffix, shoutcasttimeout, recordingpath, autolaunchxbox, autolaunchdvd, autolaunchcdda
         Dim address, subnet, gateway, nameserver, playlists, thumbnails, bookmarks, imdb, home
 
-        ' The tables are emptied before the dialog opens, so loading a second file does not append
-        ' to the rows of the first. A cancelled dialog still leaves them empty.
-        DTMusic.Clear()
-        DTPictures.Clear()
-        DTVideo.Clear()
-        DTApps.Clear()
-        DTBookmarks.Clear()
-
         Dim openFileDialog1 As New OpenFileDialog()
 
         ' The filter shows only .xml files, and DefaultExt adds that extension to a name typed
@@ -49,6 +41,24 @@ Partial Public Class Form1
         openFileDialog1.RestoreDirectory = True
 
         If openFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            ' The tables are emptied and every drive and file type unticked once a file is picked,
+            ' so loading a second file does not append to the rows of the first, the form shows
+            ' only the file's drives and extensions, and a cancelled dialog changes nothing.
+            DTMusic.Clear()
+            DTPictures.Clear()
+            DTVideo.Clear()
+            DTApps.Clear()
+            DTBookmarks.Clear()
+            For i As Integer = 0 To 6
+                clbMap.SetItemChecked(i, False)
+            Next
+            For i As Integer = 0 To 9
+                chlbMusic.SetItemChecked(i, False)
+                chlbPictures.SetItemChecked(i, False)
+            Next
+            For i As Integer = 0 To 20
+                chlbvideos.SetItemChecked(i, False)
+            Next
 
 
             Try
@@ -475,8 +485,8 @@ Partial Public Class Form1
                             ' the string "-1" is converted to a number before the comparison, so a
                             ' match at any position, including 0, checks the box. The match is on
                             ' a plain substring, not on whole extensions. Boxes are only set here,
-                            ' never cleared. The clearing happens when the music, videos or
-                            ' pictures share section opens.
+                            ' never cleared. The clearing happens when the file is picked and
+                            ' again when the music, videos or pictures share section opens.
                             If extensions.IndexOf("nfo") > "-1" Then chlbMusic.SetItemChecked(0, True)
                             If extensions.IndexOf("pls") > "-1" Then chlbMusic.SetItemChecked(1, True)
                             If extensions.IndexOf("rm") > "-1" Then chlbMusic.SetItemChecked(2, True)
@@ -524,9 +534,9 @@ Partial Public Class Form1
                             If extensions.IndexOf("bmp") > "-1" Then chlbPictures.SetItemChecked(3, True)
                             If extensions.IndexOf("gif") > "-1" Then chlbPictures.SetItemChecked(4, True)
                             If extensions.IndexOf("ico") > "-1" Then chlbPictures.SetItemChecked(5, True)
-                            ' The trailing bar keeps "tiff" from also checking the "tif" box. As a
-                            ' result, "tif" is only found when a "|" follows it in the list.
-                            If extensions.IndexOf("tif|") > "-1" Then chlbPictures.SetItemChecked(6, True)
+                            ' The trailing bar keeps "tiff" from also checking the "tif" box. One is
+                            ' added to the list so that "tif" is also found last.
+                            If (extensions & "|").IndexOf("tif|") > "-1" Then chlbPictures.SetItemChecked(6, True)
                             If extensions.IndexOf("tiff") > "-1" Then chlbPictures.SetItemChecked(7, True)
                             If extensions.IndexOf("tga") > "-1" Then chlbPictures.SetItemChecked(8, True)
                             If extensions.IndexOf("pcx") > "-1" Then chlbPictures.SetItemChecked(9, True)
@@ -643,13 +653,13 @@ Partial Public Class Form1
                             cmblanguage.SelectedIndex = 18
                         Case 42
                             cmblanguage.SelectedIndex = 19
-                        Case 1
+                        Case 44
                             cmblanguage.SelectedIndex = 20
                         Case 45
                             cmblanguage.SelectedIndex = 21
-                        Case 1
+                        Case 51
                             cmblanguage.SelectedIndex = 22
-                        Case 1
+                        Case 54
                             cmblanguage.SelectedIndex = 23
                         Case 55
                             cmblanguage.SelectedIndex = 24
@@ -704,13 +714,13 @@ Partial Public Class Form1
                             cmblanguage.SelectedIndex = 18
                         Case 42
                             cmblanguage.SelectedIndex = 19
-                        Case 1
+                        Case 44
                             cmblanguage.SelectedIndex = 20
                         Case 45
                             cmblanguage.SelectedIndex = 21
-                        Case 1
+                        Case 51
                             cmblanguage.SelectedIndex = 22
-                        Case 1
+                        Case 54
                             cmblanguage.SelectedIndex = 23
                         Case 55
                             cmblanguage.SelectedIndex = 24

@@ -10,14 +10,21 @@ Public Class ConfigTests
                      form.ckIP.Checked = True
                      form.txtaddress.Text = "10.0.0.7"
                      form.cklang.Checked = False
-                     form.cmblanguage.SelectedIndex = 8
+                     form.cmblanguage.SelectedIndex = 23
                      form.cmbScreen.SelectedIndex = 2
                      form.chlbMusic.SetItemChecked(6, False)
+                     form.chlbvideos.SetItemChecked(5, False)
+                     For Each unticked As Integer In {7, 8, 9}
+                         form.chlbPictures.SetItemChecked(unticked, False)
+                     Next
+                     form.clbMap.SetItemChecked(1, True)
+                     form.clbMap.SetItemChecked(2, False)
+                     form.clbMap.SetItemChecked(4, True)
+                     form.txtscrollysuffix.Text = "*"
                      form.txthome.Text = "e:\apps\player\"
                      form.txtdashboard.Text = "Dash.xbe"
                      form.DTMusic.Rows.Add("Jazz", "smb://box/jazz", "256")
-                     form.DTPictures.Rows.Add("photos", "smb://box/photos")
-                     form.DTVideo.Rows.Add("films", "smb://box/films", "1024")
+                     form.DTVideo.Rows.Add("films", "smb://box/films")
                      form.DTApps.Rows.Add("emu", "f:\apps\emu\default.xbe")
                      form.DTBookmarks.Rows.Add("news", "http://news.example/")
                      Answering(Sub() form.mnuSaveFile.PerformClick(), FileName(file, "Save"))
@@ -29,19 +36,23 @@ Public Class ConfigTests
                      Assert.True(form.ckIP.Checked)
                      Assert.Equal("10.0.0.7", form.txtaddress.Text)
                      Assert.False(form.cklang.Checked)
-                     Assert.Equal(8, form.cmblanguage.SelectedIndex)
+                     Assert.Equal(23, form.cmblanguage.SelectedIndex)
                      Assert.Equal(2, form.cmbScreen.SelectedIndex)
                      Assert.False(form.chlbMusic.GetItemChecked(6))
                      Assert.Equal(9, form.chlbMusic.CheckedItems.Count)
+                     Assert.False(form.chlbvideos.GetItemChecked(5))
+                     Assert.Equal({0, 1, 2, 3, 4, 5, 6}, form.chlbPictures.CheckedIndices.Cast(Of Integer)())
+                     Assert.Equal({0, 1, 3, 4}, form.clbMap.CheckedIndices.Cast(Of Integer)())
+                     Assert.Equal("*", form.txtscrollysuffix.Text)
                      Assert.Equal("e:\apps\player\", form.txthome.Text)
                      Assert.Equal("dash.xbe", form.txtdashboard.Text)
                      Assert.Equal("UTF-8", form.txtsubtitleencoding.Text)
                      Assert.Equal({"jazz", "smb://box/jazz", "256"}, form.DTMusic.Rows(0).ItemArray)
-                     Assert.Equal({"photos", "smb://box/photos", DBNull.Value}, form.DTPictures.Rows(0).ItemArray)
-                     Assert.Equal({"films", "smb://box/films", "1024"}, form.DTVideo.Rows(0).ItemArray)
+                     Assert.Equal({"films", "smb://box/films", DBNull.Value}, form.DTVideo.Rows(0).ItemArray)
                      Assert.Equal({"emu", "f:\apps\emu\default.xbe"}, form.DTApps.Rows(0).ItemArray)
                      Assert.Equal({"news", "http://news.example/"}, form.DTBookmarks.Rows(0).ItemArray)
-                     Assert.Equal(5, form.DSConfig.Tables.Cast(Of DataTable)().Sum(Function(t) t.Rows.Count))
+                     Answering(Sub() form.mnuOpen.PerformClick(), Press("Cancel"))
+                     Assert.Equal(4, form.DSConfig.Tables.Cast(Of DataTable)().Sum(Function(t) t.Rows.Count))
 
                      form.mnuNew.PerformClick()
                      AssertDefaults(form)
@@ -58,18 +69,18 @@ Public Class ConfigTests
                         "<local>", "<address*>192.168.0.9</address*>", "<home>F:\Apps\XBMP\</home>", "</local>",
                         "<videos>", "</videos>", "<pictures>", "</pictures>",
                         "<extensions>", "<pictures>jpg|tiff</pictures>", "<videos>avi</videos>", "</extensions>",
-                        "<language>41</language>", "<resolution>7</resolution>", "<usettfuifont>true</usettfuifont>", "<autolaunchdvd>false</autolaunchdvd>",
+                        "<language>51</language>", "<resolution>7</resolution>", "<usettfuifont>true</usettfuifont>", "<autolaunchdvd>false</autolaunchdvd>",
                         "</media>", "</configuration>"))
                      form.ckIP.Checked = True
                      Answering(Sub() form.mnuOpen.PerformClick(), FileName(file, "Open"))
-                     Assert.Equal({0, 2, 3, 4}, form.clbMap.CheckedIndices.Cast(Of Integer)())
+                     Assert.Equal({4}, form.clbMap.CheckedIndices.Cast(Of Integer)())
                      Assert.False(form.ckIP.Checked)
                      Assert.Equal("192.168.0.9", form.txtaddress.Text)
                      Assert.Equal("f:\apps\xbmp\", form.txthome.Text)
                      Assert.Equal({1, 7}, form.chlbPictures.CheckedIndices.Cast(Of Integer)())
                      Assert.Equal({15}, form.chlbvideos.CheckedIndices.Cast(Of Integer)())
                      Assert.True(form.cklang.Checked)
-                     Assert.Equal(18, form.cmblanguage.SelectedIndex)
+                     Assert.Equal(22, form.cmblanguage.SelectedIndex)
                      Assert.Equal(6, form.cmbScreen.SelectedIndex)
                      Assert.Equal(1, form.cmbusettfuifont.SelectedIndex)
                      Assert.Equal(0, form.cmbAutoLaunchDVD.SelectedIndex)
@@ -82,6 +93,8 @@ Public Class ConfigTests
         Assert.False(form.ckIP.Checked)
         Assert.Equal(0, form.cmblanguage.SelectedIndex)
         Assert.Equal(10, form.chlbMusic.CheckedItems.Count)
+        Assert.Equal({0, 2, 3}, form.clbMap.CheckedIndices.Cast(Of Integer)())
+        Assert.Equal("     |     ", form.txtscrollysuffix.Text)
         Assert.Equal(0, form.DSConfig.Tables.Cast(Of DataTable)().Sum(Function(t) t.Rows.Count))
     End Sub
 
