@@ -238,9 +238,7 @@ Partial Public Class Form1
                         If i = 3 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "F:,", "") & strCutPath)
                         If i = 4 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "X:,", "") & strCutPath)
                         If i = 5 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "Y:,", "") & strCutPath)
-                        ' For Z an extra backslash is placed between the device path and
-                        ' strCutPath, which already starts with one.
-                        If i = 6 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "Z:,", "") & "\" & strCutPath)
+                        If i = 6 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "Z:,", "") & strCutPath)
                     End If
                 Next
                 ' The first call closes path and the second closes shortcut. The comments below

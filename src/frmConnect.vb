@@ -39,9 +39,10 @@ Public Class frmConnect
 
         Dim siteName As String = ""
 
-        ' A name already saved is overwritten without prompting.
+        ' A name already saved is overwritten without prompting. The class name is needed because
+        ' the local siteName hides the SITENAME constant (names ignore case).
         For Each site As XmlElement In m_Config.GetFtpSites()
-            If site.GetAttribute(SITENAME) = cmbConnection.Text Then
+            If site.GetAttribute(frmConnect.SITENAME) = cmbConnection.Text Then
                 overwite = True
 
                 Exit For

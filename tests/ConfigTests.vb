@@ -118,6 +118,12 @@ Public Class ConfigTests
                      Dim cut As New XmlDocument
                      cut.Load(file)
                      Assert.Equal("Harddisk0\Partition6\apps\xbplayer\xbplayer.xbe", cut.SelectSingleNode("/shortcut/path").InnerText)
+
+                     form.clbMapcut.SetItemChecked(3, False)
+                     form.clbMapcut.SetItemChecked(6, True)
+                     Answering(Sub() form.btnSaveCut.PerformClick(), FileName(file.Replace("xbplayer.cut", "z.cut"), "Save"))
+                     cut.Load(file.Replace("xbplayer.cut", "z.cut"))
+                     Assert.Equal("Harddisk0\Partition5\apps\xbplayer\xbplayer.xbe", cut.SelectSingleNode("/shortcut/path").InnerText)
                  End Sub)
     End Sub
 

@@ -88,7 +88,8 @@ Public Class FtpTests
     <Fact>
     Public Sub ASiteSavedOnConnectIsOfferedNextTime()
         Using server As New FtpServer
-            Dim chosen As String = Nothing, filled As String = Nothing
+            Dim chosen As String = Nothing, filled As String = Nothing, siteNames As String = Nothing
+            Dim again As List(Of String) = Nothing
             Dim folder As String = WithForm(Sub(form)
                                                 form.Button5.PerformClick()
                                                 Dim texts As List(Of String) = Answering(Sub() ClickToolbar(form, form.btnRemoteConnect), Connecting(server), Press("Yes"), Type("console"), Press("OK"))
@@ -96,20 +97,25 @@ Public Class FtpTests
                                                 Assert.Equal("C,E,F", Listed(form))
                                                 ClickToolbar(form, form.btnRemoteDisconnect)
                                                 form.Button5.PerformClick()
-                                                Answering(Sub() ClickToolbar(form, form.btnRemoteConnect),
+                                                again = Answering(Sub() ClickToolbar(form, form.btnRemoteConnect),
                                                           Sub(dialog)
                                                               Dim connect As frmConnect = CType(dialog, frmConnect)
                                                               chosen = connect.cmbConnection.Text
                                                               filled = connect.txtServer.Text & ":" & connect.txtPort.Text
+                                                              connect.cmdSave.PerformClick()
+                                                              siteNames = String.Join(",", connect.cmbConnection.Items.Cast(Of String)())
                                                               Press("Cancel")(dialog)
-                                                          End Sub)
+                                                          End Sub, Press("OK"))
                                             End Sub)
             Assert.Equal("console", chosen)
             Assert.Equal("127.0.0.1:" & server.Port, filled)
+            Assert.Equal("console settings saved.", again(1))
+            Assert.Equal("(New),console", siteNames)
             Dim saved As New XmlDocument
             saved.Load(Path.Combine(folder, "ftpinfo.xml"))
             Dim site As XmlElement = CType(saved.SelectSingleNode("/ftpConfig/ftpSite[@name='console']"), XmlElement)
             Assert.Equal("127.0.0.1", site.GetAttribute("server"))
+            Assert.Equal(1, saved.SelectNodes("/ftpConfig/ftpSite").Count)
             Assert.Equal("console", saved.DocumentElement.GetAttribute("lastConnection"))
             Assert.NotEqual("", site.GetAttribute("lastUsed"))
         End Using
