@@ -183,6 +183,7 @@ Partial Public Class Form1
     Private Sub mnuabout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuabout.Click
         Dim dlg As Form2 = New Form2()
         dlg.ShowDialog(Me)
+        dlg.Dispose()
     End Sub
 
     ''' <summary>

@@ -519,6 +519,7 @@ Partial Public Class Form1
                 Me.Cursor = Cursors.Default
             End Try
         End If
+        fConnect.Dispose()
     End Sub
 
     'disconnects from the remote server
@@ -672,6 +673,7 @@ Partial Public Class Form1
             Finally
             End Try
         End If
+        fPrompt.Dispose()
     End Sub
 
 #End Region

@@ -54,9 +54,11 @@ Public Class frmConnect
         Else
             Dim ofrmPrompt As frmPrompt = New frmPrompt("Enter a name", "Enter a name to save this Ftp connection.", txtServer.Text)
             If ofrmPrompt.ShowDialog(Me) <> DialogResult.OK Then
+                ofrmPrompt.Dispose()
                 Exit Sub
             End If
             siteName = ofrmPrompt.Value
+            ofrmPrompt.Dispose()
         End If
 
         Dim dir As Object = Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location)

@@ -156,13 +156,16 @@ Public Class ConfigTests
     <Fact>
     Public Sub AboutShowsTheVersionAndOkClosesIt()
         Dim shown As String = Nothing
+        Dim about As Form = Nothing
         WithForm(Sub(form)
                      Answering(Sub() form.mnuabout.PerformClick(),
                                Sub(dialog)
+                                   about = dialog
                                    shown = String.Join(" ", Controls(Of Label)(dialog).Select(Function(l) l.Text))
                                    Press("OK")(dialog)
                                End Sub)
                      Assert.Equal(1, Application.OpenForms.Count)
+                     Assert.True(about.IsDisposed)
                  End Sub)
         Assert.Contains(GetType(Form1).Assembly.GetName().Version.ToString(), shown)
     End Sub

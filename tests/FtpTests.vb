@@ -45,10 +45,12 @@ Public Class FtpTests
         Using server As New FtpServer
             WithForm(Sub(form)
                          Dim okFor As New List(Of Boolean)
+                         Dim shown As frmConnect = Nothing
                          form.Button5.PerformClick()
                          Answering(Sub() ClickToolbar(form, form.btnRemoteConnect),
                                    Sub(dialog)
                                        Dim connect As frmConnect = CType(dialog, frmConnect)
+                                       shown = connect
                                        connect.txtServer.Text = "127.0.0.1"
                                        connect.txtUser.Text = "xbox"
                                        connect.txtPassword.Text = "xbox"
@@ -64,6 +66,7 @@ Public Class FtpTests
                                    Press("No"), Press("OK"))
                          Assert.Equal({False, False, True}, okFor)
                          Assert.StartsWith("Connection failed", form.general.Text)
+                         Assert.True(shown.IsDisposed)
                          Assert.Equal(0, form.lvRemote.Items.Count)
 
                          Connect(form, server)
