@@ -291,12 +291,13 @@ Partial Public Class Form1
 
 #Region "Remote Files Tree Context Menu"
     ''' <summary>
-    ''' Turns the selected remote entry into a console path. It needs a selected item, because
-    ''' SelectedItems(0) throws if the list has no selection. For example, with m_sRemoteDir
+    ''' Turns the selected remote entry into a console path. With no item selected it does
+    ''' nothing. For example, with m_sRemoteDir
     ''' "/F/apps/" and item "xbplayer", CutPath becomes "\F\apps\xbplayer" and then
     ''' "F\apps\xbplayer".
     ''' </summary>
     Private Sub cmnuHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuHome.Click
+        If lvRemote.SelectedItems.Count = 0 Then Exit Sub
         CutPath = m_sRemoteDir + lvRemote.SelectedItems(0).Text
         CutPath = Replace(CutPath, "/", "\")
         CutPath = Strings.Right(CutPath, Len(CutPath) - 1)
@@ -313,6 +314,7 @@ Partial Public Class Form1
     ''' Same path conversion as cmnuHome_Click, written to the playlists box.
     ''' </summary>
     Private Sub cmnuPlaylist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuPlaylist.Click
+        If lvRemote.SelectedItems.Count = 0 Then Exit Sub
         CutPath = m_sRemoteDir + lvRemote.SelectedItems(0).Text
         CutPath = Replace(CutPath, "/", "\")
         CutPath = Strings.Right(CutPath, Len(CutPath) - 1)
@@ -325,6 +327,7 @@ Partial Public Class Form1
     ''' Same path conversion as cmnuHome_Click, written to the thumbnails box.
     ''' </summary>
     Private Sub cmnuthumbs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuthumbs.Click
+        If lvRemote.SelectedItems.Count = 0 Then Exit Sub
         CutPath = m_sRemoteDir + lvRemote.SelectedItems(0).Text
         CutPath = Replace(CutPath, "/", "\")
         CutPath = Strings.Right(CutPath, Len(CutPath) - 1)
@@ -337,6 +340,7 @@ Partial Public Class Form1
     ''' Same path conversion as cmnuHome_Click, written to the bookmarks box.
     ''' </summary>
     Private Sub cmnuBookmarks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuBookmarks.Click
+        If lvRemote.SelectedItems.Count = 0 Then Exit Sub
         CutPath = m_sRemoteDir + lvRemote.SelectedItems(0).Text
         CutPath = Replace(CutPath, "/", "\")
         CutPath = Strings.Right(CutPath, Len(CutPath) - 1)
@@ -349,6 +353,7 @@ Partial Public Class Form1
     ''' Same path conversion as cmnuHome_Click, written to the IMDB box.
     ''' </summary>
     Private Sub cmnuIMDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuIMDB.Click
+        If lvRemote.SelectedItems.Count = 0 Then Exit Sub
         CutPath = m_sRemoteDir + lvRemote.SelectedItems(0).Text
         CutPath = Replace(CutPath, "/", "\")
         CutPath = Strings.Right(CutPath, Len(CutPath) - 1)
@@ -361,6 +366,7 @@ Partial Public Class Form1
     ''' Same path conversion as cmnuHome_Click, written to the recording path box.
     ''' </summary>
     Private Sub cmnuRecordingPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuRecordingPath.Click
+        If lvRemote.SelectedItems.Count = 0 Then Exit Sub
         CutPath = m_sRemoteDir + lvRemote.SelectedItems(0).Text
         CutPath = Replace(CutPath, "/", "\")
         CutPath = Strings.Right(CutPath, Len(CutPath) - 1)

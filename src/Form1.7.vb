@@ -61,20 +61,16 @@ Partial Public Class Form1
             Next
 
 
+            Dim objReader As System.IO.StreamReader
             Try
                 Cursor = Cursors.WaitCursor
 
-                Cursor = Cursors.Default
-            Catch exp As Exception
-                MessageBox.Show("The following error occurred while trying to Load config.xml: " & exp.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-
-            End Try
-
-            Dim objReader As New System.IO.StreamReader(openFileDialog1.FileName)
+            objReader = New System.IO.StreamReader(openFileDialog1.FileName)
 
             ' Each pass reads one line and runs it through every test below, in order. A section
             ' block consumes lines up to its own closing tag. That closing tag then matches
-            ' nothing further down. Reading stops at the "</configuration>" line.
+            ' nothing further down. Reading stops at the "</configuration>" line, or at the end of
+            ' a file that lacks it, where every section loop below stops too.
             Do
                 line = objReader.ReadLine
                 ' Every line is trimmed, stripped of all tabs, including inner ones, and
@@ -110,7 +106,7 @@ Partial Public Class Form1
 
 
                 If LCase(Strings.Left(Trim(line), 7)) = "<local>" Then
-                    Do While LCase(Strings.Left(Trim(line), 8)) <> "</local>"
+                    Do While LCase(Strings.Left(Trim(line), 8)) <> "</local>" And Not objReader.EndOfStream
                         If LCase(Strings.Left(Trim(line), 9)) = "<address>" Then
                             ckIP.Checked = True
                             address = Trim(line)
@@ -240,14 +236,14 @@ Partial Public Class Form1
                             chlbMusic.SetItemCheckState(i, CheckState.Unchecked)
                         End With
                     Next
-                    Do While line <> "</music>"
+                    Do While line <> "</music>" And Not objReader.EndOfStream
                         ' The read comes before any test, so the "<music>" line itself is not
                         ' checked for a share.
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
 
                         If line = "<share>" Then
-                            Do While LCase(Trim(line)) <> "</share>"
+                            Do While LCase(Trim(line)) <> "</share>" And Not objReader.EndOfStream
                                 line = objReader.ReadLine
                                 line = LCase(Replace(Trim(line), vbTab, ""))
                                 ' Tags are tested by prefix, so each of name, url and cachesize
@@ -299,7 +295,7 @@ Partial Public Class Form1
                             chlbvideos.SetItemCheckState(i, CheckState.Unchecked)
                         End With
                     Next
-                    Do While line <> "</videos>"
+                    Do While line <> "</videos>" And Not objReader.EndOfStream
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
 
@@ -337,7 +333,7 @@ Partial Public Class Form1
                                     videoCache = ""
 
                                 End If
-                            Loop Until line = "</share>"
+                            Loop Until line = "</share>" Or objReader.EndOfStream
                         End If
 
 
@@ -353,7 +349,7 @@ Partial Public Class Form1
                         End With
 
                     Next
-                    Do While line <> "</pictures>"
+                    Do While line <> "</pictures>" And Not objReader.EndOfStream
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
 
@@ -390,7 +386,7 @@ Partial Public Class Form1
                                     pictureCache = ""
 
                                 End If
-                            Loop Until line = "</share>"
+                            Loop Until line = "</share>" Or objReader.EndOfStream
                         End If
                     Loop
                 End If
@@ -398,7 +394,7 @@ Partial Public Class Form1
 
                 ' App shares carry only a name and a url. A cachesize line inside them is ignored.
                 If line = "<apps>" Then
-                    Do While line <> "</apps>"
+                    Do While line <> "</apps>" And Not objReader.EndOfStream
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
                         If line = "<share>" Then
@@ -423,7 +419,7 @@ Partial Public Class Form1
                                     appName = ""
                                     appUrl = ""
                                 End If
-                            Loop Until line = "</share>"
+                            Loop Until line = "</share>" Or objReader.EndOfStream
 
                         End If
 
@@ -434,7 +430,7 @@ Partial Public Class Form1
                 ' Bookmarks live under <applications>, each in its own <bookmark> block with a
                 ' name and a path. This is a different section from <apps>.
                 If LCase(Trim(line)) = "<applications>" Then
-                    Do While LCase(Trim(line)) <> "</applications>"
+                    Do While LCase(Trim(line)) <> "</applications>" And Not objReader.EndOfStream
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
                         If line = "<bookmark>" Then
@@ -464,7 +460,7 @@ Partial Public Class Form1
                                     path = ""
                                 End If
 
-                            Loop Until line = "</bookmark>"
+                            Loop Until line = "</bookmark>" Or objReader.EndOfStream
                         End If
                     Loop
                 End If
@@ -541,7 +537,7 @@ Partial Public Class Form1
                             If extensions.IndexOf("tga") > "-1" Then chlbPictures.SetItemChecked(8, True)
                             If extensions.IndexOf("pcx") > "-1" Then chlbPictures.SetItemChecked(9, True)
                         End If
-                    Loop Until line = "</extensions>"
+                    Loop Until line = "</extensions>" Or objReader.EndOfStream
                 End If
 
 
@@ -580,11 +576,11 @@ Partial Public Class Form1
                     resolution = Replace(Trim(line), vbTab, "")
                     resolution = Replace(resolution, "<resolution>", "")
                     resolution = Replace(resolution, "</resolution>", "")
-                    ' With Option Strict Off, the text is converted to a number for each Case.
+                    ' Val turns the text into a number, and an empty or non-numeric value gives 0.
                     ' File values 1 to 7 select combo indexes 0 to 6, so
                     ' "<resolution>3</resolution>" selects index 2. Any other number leaves the
                     ' current selection unchanged.
-                    Select Case (resolution)
+                    Select Case Val(resolution)
                         Case 1
                             cmbScreen.SelectedIndex = 0
                         Case 2
@@ -612,7 +608,7 @@ Partial Public Class Form1
                     ' Language codes are sparse, so the combo index is not the code minus one.
                     ' Code 9 selects 6, 20 selects 8, 41 selects 18 and 55 selects 24. A code not
                     ' listed leaves the current selection unchanged.
-                    Select Case (language)
+                    Select Case Val(language)
                         Case 1
                             cmblanguage.SelectedIndex = 0
                         Case 2
@@ -673,7 +669,7 @@ Partial Public Class Form1
                     language = Replace(Trim(line), vbTab, "")
                     language = Replace(language, "<language*>", "")
                     language = Replace(language, "</language*>", "")
-                    Select Case (language)
+                    Select Case Val(language)
                         Case 1
                             cmblanguage.SelectedIndex = 0
                         Case 2
@@ -836,15 +832,20 @@ Partial Public Class Form1
                 End If
 
 
-            Loop Until LCase(Trim(line)) = ("</configuration>")
+            Loop Until LCase(Trim(line)) = ("</configuration>") Or objReader.EndOfStream
 
             objReader.BaseStream.Position = 0
 
             objReader.Close()
 
+            Catch exp As Exception
+                MessageBox.Show("The following error occurred while trying to Load config.xml: " & exp.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Cursor = Cursors.Default
             If Not objReader Is Nothing Then
                 objReader.Close()
             End If
+            End Try
         End If
 
     End Sub

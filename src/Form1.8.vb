@@ -24,11 +24,12 @@ Partial Public Class Form1
         SaveFileDialog1.Filter = "xml (*.xml)|*.xml;*.xml"
         SaveFileDialog1.FilterIndex = 1
         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+            Dim _XmlDoc As Xml.XmlTextWriter
             Try
 
                 ' A Nothing encoding makes the writer produce UTF-8 without an encoding attribute.
                 ' No XML declaration is written, because WriteStartDocument is never called.
-                Dim _XmlDoc As New Xml.XmlTextWriter(SaveFileDialog1.FileName, Nothing)
+                _XmlDoc = New Xml.XmlTextWriter(SaveFileDialog1.FileName, Nothing)
 
                 _XmlDoc.Formatting = Xml.Formatting.Indented
                 _XmlDoc.WriteStartElement("configuration")
@@ -36,7 +37,8 @@ Partial Public Class Form1
 
                 ' The loop bounds are fixed item counts, not the list sizes. clbMap must hold at
                 ' least 7 items, chlbMusic and chlbPictures 10, and chlbvideos 21. Otherwise
-                ' GetItemCheckState throws and the save falls through to the error message.
+                ' GetItemCheckState throws, the save falls through to the error message and the
+                ' file is closed as far as it was written.
                 For MapCount = 0 To 6
                     Dim checkedItems As CheckedListBox.CheckedItemCollection = clbMap.CheckedItems
                     If clbMap.GetItemCheckState(MapCount) = CheckState.Checked Then
@@ -409,6 +411,8 @@ Partial Public Class Form1
 
             Catch ex As Exception
                 MessageBox.Show("The following error occurred while trying to save xml: " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                If _XmlDoc IsNot Nothing Then _XmlDoc.Close()
             End Try
 
         End If

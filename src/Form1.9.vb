@@ -118,14 +118,16 @@ Partial Public Class Form1
 
 
     Private Sub lvRemote_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvRemote.Click
-        CutPath = m_sRemoteDir & lvRemote.SelectedItems(0).Text
+        If lvRemote.SelectedItems.Count > 0 Then
+            CutPath = m_sRemoteDir & lvRemote.SelectedItems(0).Text
 
-        CutPath = Replace(CutPath, "/", "\")
-        CutPath = Strings.Right(CutPath, Len(CutPath) - 2)
+            CutPath = Replace(CutPath, "/", "\")
+            CutPath = Strings.Right(CutPath, Len(CutPath) - 2)
 
 
-        txtmapcut.Text = CutPath
-        ToolTip1.SetToolTip(txtmapcut, CutPath)
+            txtmapcut.Text = CutPath
+            ToolTip1.SetToolTip(txtmapcut, CutPath)
+        End If
 
         If lvRemote.SelectedItems.Count > 0 Then
             btnRemoteDelete.Enabled = True

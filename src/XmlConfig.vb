@@ -72,8 +72,16 @@ Public Class XmlConfig
     Return m_XmlConfig.SelectNodes("/" & XmlConfigElemRoot & "/" & XmlConfigElemFtpSite)
   End Function
 
+  ' The site is found by comparing names, so a name holding a quote needs no escaping.
+  Private Function FindSite(ByVal name As String) As XmlElement
+    For Each site As XmlElement In GetFtpSites()
+      If site.GetAttribute(XmlConfigAttrName) = name Then Return site
+    Next
+    Return Nothing
+  End Function
+
   Public Sub ExtractFtpSite(ByVal siteName As String, ByRef server As String, ByRef user As String, ByRef password As String, ByRef port As String, ByRef passive As Boolean, ByRef localDir As String, ByRef remoteDir As String)
-    Dim site As XmlElement = m_XmlConfig.SelectSingleNode("/" & XmlConfigElemRoot & "/" & XmlConfigElemFtpSite + "[@name=""" + siteName + """]")
+    Dim site As XmlElement = FindSite(siteName)
     If (site IsNot Nothing) Then
       server = site.GetAttribute(XmlConfigAttrServer)
       user = site.GetAttribute(XmlConfigAttrUser)
@@ -97,7 +105,7 @@ Public Class XmlConfig
     End Get
     Set(ByVal value As String)
       m_XmlConfig.DocumentElement.SetAttribute(XmlConfigAttrLastConnection, value)
-      Dim site As XmlElement = m_XmlConfig.SelectSingleNode("/" & XmlConfigElemRoot & "/" & XmlConfigElemFtpSite + "[@name=""" + value + """]")
+      Dim site As XmlElement = FindSite(value)
       If site IsNot Nothing Then site.SetAttribute(XmlConfigAttrLastUsed, DateTime.Now.ToString("yyyy-MM-dd") + "T" + DateTime.Now.ToString("HH:mm:ss"))
     End Set
   End Property
@@ -119,7 +127,7 @@ Public Class XmlConfig
 
   Public Sub SaveSite(ByVal name As String, ByVal hostName As String, ByVal user As String, ByVal password As String, ByVal port As Integer, ByVal passive As Boolean, ByVal localDir As String, ByVal remoteDir As String)
     Dim nodeNew As Boolean = False
-    Dim site As XmlElement = m_XmlConfig.SelectSingleNode("/" & XmlConfigElemRoot & "/" & XmlConfigElemFtpSite + "[@name=""" + name + """]")
+    Dim site As XmlElement = FindSite(name)
     If site Is Nothing Then
       site = m_XmlConfig.CreateElement(XmlConfigElemFtpSite)
       nodeNew = True

@@ -84,6 +84,15 @@ Public Class ConfigTests
                      Assert.Equal(6, form.cmbScreen.SelectedIndex)
                      Assert.Equal(1, form.cmbusettfuifont.SelectedIndex)
                      Assert.Equal(0, form.cmbAutoLaunchDVD.SelectedIndex)
+
+                     IO.File.WriteAllText(file, String.Join(vbLf, "<configuration>", "<music>", "<share>", "<name>cut off</name>"))
+                     Answering(Sub() form.mnuOpen.PerformClick(), FileName(file, "Open"))
+                     Assert.Equal(0, form.DTMusic.Rows.Count)
+                     Using locked As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.None)
+                         Dim texts As List(Of String) = Answering(Sub() form.mnuOpen.PerformClick(), FileName(file, "Open"), Press("OK"))
+                         Assert.StartsWith("The following error occurred while trying to Load config.xml", texts(1))
+                     End Using
+                     Assert.Equal(Cursors.Default, form.Cursor)
                  End Sub)
     End Sub
 

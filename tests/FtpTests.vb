@@ -194,8 +194,16 @@ Public Class FtpTests
                              pair.Key.PerformClick()
                              Assert.Equal("f:\apps\xbmp", pair.Value.Text)
                          Next
+                         [Select](form)
+                         For Each pair As KeyValuePair(Of MenuItem, TextBox) In boxes
+                             pair.Key.PerformClick()
+                             Assert.Equal("f:\apps\xbmp", pair.Value.Text)
+                         Next
 
                          [Select](form, "default.xbe")
+                         Raise(form.lvRemote, "OnClick", EventArgs.Empty)
+                         Assert.Equal("\apps\default.xbe", form.txtmapcut.Text)
+                         [Select](form)
                          Raise(form.lvRemote, "OnClick", EventArgs.Empty)
                          Assert.Equal("\apps\default.xbe", form.txtmapcut.Text)
                      End Sub)

@@ -29,8 +29,9 @@ Friend Module Ui
                                      End Try
                                  End Sub)
         thread.SetApartmentState(ApartmentState.STA)
+        thread.IsBackground = True
         thread.Start()
-        thread.Join()
+        Assert.True(thread.Join(TimeSpan.FromMinutes(2)), "the form stopped answering")
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
         Return folder
     End Function
