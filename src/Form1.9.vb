@@ -127,9 +127,7 @@ Partial Public Class Form1
 
             txtmapcut.Text = CutPath
             ToolTip1.SetToolTip(txtmapcut, CutPath)
-        End If
 
-        If lvRemote.SelectedItems.Count > 0 Then
             btnRemoteDelete.Enabled = True
             btnRemoteRename.Enabled = True
             btnRemoteMkDir.Enabled = True
