@@ -51,7 +51,7 @@ Public Class DirectoryListBox
 #End Region
 
 
-#Region "Properies"
+#Region "Properties"
 
     Public ReadOnly Property DirectoryPath() As String
         Get

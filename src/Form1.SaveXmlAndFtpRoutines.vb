@@ -434,7 +434,7 @@ Partial Public Class Form1
         If LCase(Microsoft.VisualBasic.Left(CutPath, 2)) = "z\" Then PathFix = "z:"
 
     End Sub
-    Function GetDirectectory()
+    Function GetDirectory()
         Dim z As Boolean = True
         Dim objDirectory As New DirectoryListBox
         objDirectory.StartLocation = DirectoryListBox.FolderBrowserFolder.NetworkNeighborhood
@@ -542,7 +542,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub RefreshListView(ByVal local As Boolean)
-        Dim z As Boolean = False
+        Dim largeIcons As Boolean = False
 
         Dim count As Integer = 0
 
@@ -563,8 +563,8 @@ Partial Public Class Form1
         'enable parent dir button
         Me.btnRemoteParent.Enabled = (m_sRemoteDir <> "/")
         'now we got the directory list
-        z = (lv.View = View.LargeIcon)
-        If z Then
+        largeIcons = (lv.View = View.LargeIcon)
+        If largeIcons Then
             ilist = lv.LargeImageList
         Else
             ilist = lv.SmallImageList
@@ -580,7 +580,7 @@ Partial Public Class Form1
 
         For Each ftpItem As ListItem In arr
             lvItem = lv.Items.Add(ftpItem.Name)
-            ilist.Images.Add(ftpItem.GetIcon(z))
+            ilist.Images.Add(ftpItem.GetIcon(largeIcons))
             lvItem.ImageIndex = iImage
             'remote size
             Size = CType(ftpItem.Size / 1024, Int64)

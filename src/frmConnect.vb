@@ -35,7 +35,7 @@ Public Class frmConnect
     Private m_Config As XmlConfig
 
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        Dim overwite As Boolean = False
+        Dim overwrite As Boolean = False
 
         Dim siteName As String = ""
 
@@ -43,13 +43,13 @@ Public Class frmConnect
         ' the local siteName hides the SITENAME constant (names ignore case).
         For Each site As XmlElement In m_Config.GetFtpSites()
             If site.GetAttribute(frmConnect.SITENAME) = cmbConnection.Text Then
-                overwite = True
+                overwrite = True
 
                 Exit For
             End If
         Next
 
-        If overwite Then
+        If overwrite Then
             siteName = cmbConnection.Text
         Else
             Dim ofrmPrompt As frmPrompt = New frmPrompt("Enter a name", "Enter a name to save this Ftp connection.", txtServer.Text)
@@ -67,7 +67,7 @@ Public Class frmConnect
         MessageBox.Show(siteName & " settings saved.", "Settings Saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         ' Only new names are added, so the list never holds a duplicate.
-        If overwite = False Then
+        If overwrite = False Then
             cmbConnection.Items.Add(siteName)
             cmbConnection.Text = siteName
         End If
@@ -93,12 +93,12 @@ Public Class frmConnect
     Private Sub GetConnectionDetails(ByVal name As String)
         Dim pass, remoteDir As String
         Dim local As String = GetLocalDir()
-        Dim isFTP As Boolean = False
+        Dim passive As Boolean = False
         Dim port As String = "21"
         remoteDir = "/"
 
         Dim server, user As String
-        m_Config.ExtractFtpSite(name, server, user, pass, port, isFTP, local, remoteDir)
+        m_Config.ExtractFtpSite(name, server, user, pass, port, passive, local, remoteDir)
         txtServer.Text = server
         txtUser.Text = user
         txtPassword.Text = pass
