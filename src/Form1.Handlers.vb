@@ -23,7 +23,6 @@ Partial Public Class Form1
     ''' local directory for file transfers and runs the once-a-day version check.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim mMainGUI As Object = New Form1
         Dim i As Integer
         For i = 0 To chlbMusic.Items.Count - 1
             chlbMusic.SetItemChecked(i, True)
@@ -202,7 +201,6 @@ Partial Public Class Form1
         ' Exactly one partition must be checked; none or more than one stops here, before the save
         ' dialog opens.
         For i = 0 To 6
-            Dim j As CheckedListBox.CheckedItemCollection = clbMapcut.CheckedItems
             If clbMapcut.CheckedItems.Count > 1 Then
                 MsgBox("You can have only one partition." & vbCr & vbCr & "Choose one(1) and try again!")
                 Exit Sub
@@ -211,7 +209,6 @@ Partial Public Class Form1
                 Exit Sub
             End If
         Next
-        i = 0
         With SaveFileDialog1
             .FileName = "XBOX Media Player.cut"
             .DefaultExt = ".cut"
@@ -231,7 +228,6 @@ Partial Public Class Form1
                 ' style prefix is stripped from the item text, so the rest of the item must be the
                 ' device path.
                 For i = 0 To 6
-                    Dim j As CheckedListBox.CheckedItemCollection = clbMapcut.CheckedItems
                     If clbMapcut.GetItemCheckState(i) = CheckState.Checked Then
                         If i = 0 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "C:,", "") & strCutPath)
                         If i = 1 Then cutwriter.WriteString(Replace(clbMapcut.Items(i), "D:,", "") & strCutPath)

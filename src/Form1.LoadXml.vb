@@ -232,9 +232,7 @@ Partial Public Class Form1
                     ' before <music> in the file would have its music checks wiped. The list must
                     ' hold at least ten items, or SetItemCheckState throws.
                     For i As Integer = 0 To 9
-                        With chlbMusic.CheckedItems
-                            chlbMusic.SetItemCheckState(i, CheckState.Unchecked)
-                        End With
+                        chlbMusic.SetItemCheckState(i, CheckState.Unchecked)
                     Next
                     Do While line <> "</music>" And Not objReader.EndOfStream
                         ' The read comes before any test, so the "<music>" line itself is not
@@ -291,9 +289,7 @@ Partial Public Class Form1
                     ' same ordering rule applies: <videos> must precede <extensions> for the video
                     ' checks to survive.
                     For i As Integer = 0 To 20
-                        With chlbvideos.CheckedItems
-                            chlbvideos.SetItemCheckState(i, CheckState.Unchecked)
-                        End With
+                        chlbvideos.SetItemCheckState(i, CheckState.Unchecked)
                     Next
                     Do While line <> "</videos>" And Not objReader.EndOfStream
                         line = objReader.ReadLine
@@ -344,9 +340,7 @@ Partial Public Class Form1
                     ' Ten picture boxes, indexes 0 to 9, cleared for the same reason as the music
                     ' and video lists.
                     For i As Integer = 0 To 9
-                        With chlbPictures.CheckedItems
-                            chlbPictures.SetItemCheckState(i, CheckState.Unchecked)
-                        End With
+                        chlbPictures.SetItemCheckState(i, CheckState.Unchecked)
 
                     Next
                     Do While line <> "</pictures>" And Not objReader.EndOfStream

@@ -16,7 +16,6 @@ Partial Public Class Form1
         Dim MusicCount As Integer
         Dim VideosCount As Integer
         Dim PicturesCount As Integer
-        Dim z As Boolean = True
 
         SaveFileDialog1.FileName = "config.xml"
         SaveFileDialog1.DefaultExt = ".xml"
@@ -40,17 +39,15 @@ Partial Public Class Form1
                 ' GetItemCheckState throws, the save falls through to the error message and the
                 ' file is closed as far as it was written.
                 For MapCount = 0 To 6
-                    Dim checkedItems As CheckedListBox.CheckedItemCollection = clbMap.CheckedItems
                     If clbMap.GetItemCheckState(MapCount) = CheckState.Checked Then
                         _XmlDoc.WriteStartElement("map")
                         _XmlDoc.WriteString(clbMap.Items(MapCount))
                         _XmlDoc.WriteEndElement()
                     End If
-                    checkedItems = Nothing
                 Next
 
                 _XmlDoc.WriteStartElement("local")
-                If ckIP.Checked = z Then
+                If ckIP.Checked Then
                     _XmlDoc.WriteStartElement("address")
                     _XmlDoc.WriteString(txtaddress.Text)
                     _XmlDoc.WriteEndElement()
@@ -251,14 +248,12 @@ Partial Public Class Form1
                 Dim pictureExt As String
 
                 For MusicCount = 0 To 9
-                    Dim checkedItems As CheckedListBox.CheckedItemCollection = chlbMusic.CheckedItems
                     If chlbMusic.GetItemCheckState(MusicCount) = CheckState.Checked Then
                         ' Each checked item is appended with a trailing "|". A and B give "A|B|",
                         ' and the last bar is cut off below to give "A|B". The string starts as
                         ' Nothing, which VB concatenates as empty text.
                         musicExt = musicExt + chlbMusic.Items(MusicCount) + "|"
                     End If
-                    checkedItems = Nothing
                 Next
 
                 ' When nothing is checked the length is 0 and the element is written empty. This
@@ -273,11 +268,9 @@ Partial Public Class Form1
                 _XmlDoc.WriteStartElement("videos")
 
                 For VideosCount = 0 To 20
-                    Dim checkedItems As CheckedListBox.CheckedItemCollection = chlbvideos.CheckedItems
                     If chlbvideos.GetItemCheckState(VideosCount) = CheckState.Checked Then
                         videosExt = videosExt + chlbvideos.Items(VideosCount) + "|"
                     End If
-                    checkedItems = Nothing
                 Next
 
                 If Len(videosExt) <> 0 Then
@@ -289,11 +282,9 @@ Partial Public Class Form1
                 _XmlDoc.WriteStartElement("pictures")
 
                 For PicturesCount = 0 To 9
-                    Dim checkedItems As CheckedListBox.CheckedItemCollection = chlbPictures.CheckedItems
                     If chlbPictures.GetItemCheckState(PicturesCount) = CheckState.Checked Then
                         pictureExt = pictureExt + chlbPictures.Items(PicturesCount) + "|"
                     End If
-                    checkedItems = Nothing
                 Next
 
                 If Len(pictureExt) <> 0 Then
@@ -333,7 +324,7 @@ Partial Public Class Form1
                 _XmlDoc.WriteString(Resolution)
                 _XmlDoc.WriteEndElement()
 
-                If cklang.Checked = z Then
+                If cklang.Checked Then
                     Language = cmblanguage.SelectedItem
                     ' The first three characters are kept and then trimmed. For example, "en
                     ' English" gives "en " and then "en".
@@ -435,25 +426,24 @@ Partial Public Class Form1
 
     End Sub
     Function GetDirectory()
-        Dim z As Boolean = True
         Dim objDirectory As New DirectoryListBox
         objDirectory.StartLocation = DirectoryListBox.FolderBrowserFolder.NetworkNeighborhood
-        Dim dr As DialogResult = objDirectory.ShowDialog()
+        objDirectory.ShowDialog()
         ' Only the returned path decides whether anything is stored; the dialog result is not
         ' consulted. An empty path leaves all three boxes as they were.
         If objDirectory.DirectoryPath <> "" Then
 
-            If tbPictures.Focus = z Then
+            If tbPictures.Focus Then
                 ' Backslashes are turned into forward slashes before the path is stored in the
                 ' box.
                 txtPicturesPath.Text = Replace(objDirectory.DirectoryPath, "\", "/")
 
             End If
-            If tbVideo.Focus = z Then
+            If tbVideo.Focus Then
                 txtVideoPath.Text = Replace(objDirectory.DirectoryPath, "\", "/")
 
             End If
-            If tbMusic.Focus = z Then
+            If tbMusic.Focus Then
                 txtMusicPath.Text = Replace(objDirectory.DirectoryPath, "\", "/")
             End If
         End If

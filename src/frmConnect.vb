@@ -61,8 +61,7 @@ Public Class frmConnect
             ofrmPrompt.Dispose()
         End If
 
-        Dim dir As Object = Path.GetDirectoryName(Assembly.GetExecutingAssembly.Location)
-        m_Config.SaveSite(siteName, txtServer.Text, txtUser.Text, txtPassword.Text, Convert.ToInt32(txtPort.Text), False, CStr(dir), "/")
+        m_Config.SaveSite(siteName, txtServer.Text, txtUser.Text, txtPassword.Text, Convert.ToInt32(txtPort.Text), False, GetLocalDir(), "/")
 
         MessageBox.Show(siteName & " settings saved.", "Settings Saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
