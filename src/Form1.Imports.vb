@@ -9,7 +9,7 @@ Imports System.Windows.Forms.VisualStyles
 Imports System.Web
 Imports System.Web.HttpUtility
 Imports System.Math
-Imports DevPowerNet.WebVersionCheck
+Imports DevPower.Net.WebVersionCheck
 Imports DevPower.Net
 Imports System.Runtime.Serialization.Formatters.Binary
 
