@@ -26,7 +26,7 @@ Partial Public Class Form1
         Dim bookmarkName, path As String
         Dim extensions As String
         Dim MyRow As DataRow
-        Dim dialog1, dashboard, shutdowntime, sensitivity, xnsbuffer, resolution, language, subtitleencoding, usettfuifont, screensaver, snapstreamserver, snapstreamuser, precache, scrollysuffix, shoutcasttimeout, recordingpath, autolaunchxbox, autolaunchdvd, autolaunchcdda
+        Dim map, dashboard, shutdowntime, sensitivity, xnsbuffer, resolution, language, subtitleencoding, usettfuifont, screensaver, snapstreamserver, snapstreamuser, precache, scrollysuffix, shoutcasttimeout, recordingpath, autolaunchxbox, autolaunchdvd, autolaunchcdda
         Dim address, subnet, gateway, nameserver, playlists, thumbnails, bookmarks, imdb, home
 
         Dim openFileDialog1 As New OpenFileDialog()
@@ -83,22 +83,22 @@ Partial Public Class Form1
                 ' pass. A new test placed above this block would miss it.
                 If LCase(Strings.Left(Trim(line), 5)) = "<map>" Then
                     Do While LCase(Strings.Left(Trim(line), 5)) = "<map>"
-                        dialog1 = LCase(Trim(line))
-                        dialog1 = Replace(dialog1, "<map>", "")
-                        dialog1 = Replace(dialog1, "</map>", "")
+                        map = LCase(Trim(line))
+                        map = Replace(map, "<map>", "")
+                        map = Replace(map, "</map>", "")
 
                         ' Matches the whole pair exactly after tag removal. For example,
                         ' "<map>C:,Harddisk0\Partition2</map>" becomes "c:,harddisk0\partition2"
                         ' and checks item 0. Items 0 to 6 stand for C, D, E, F, X, Y and Z in that
                         ' order, so the list order must match. A pair not listed here checks
                         ' nothing.
-                        If dialog1 = "c:,harddisk0\partition2" Then clbMap.SetItemChecked(0, True)
-                        If dialog1 = "d:,harddisk0\partition0" Then clbMap.SetItemChecked(1, True)
-                        If dialog1 = "e:,harddisk0\partition1" Then clbMap.SetItemChecked(2, True)
-                        If dialog1 = "f:,harddisk0\partition6" Then clbMap.SetItemChecked(3, True)
-                        If dialog1 = "x:,harddisk0\partition3" Then clbMap.SetItemChecked(4, True)
-                        If dialog1 = "y:,harddisk0\partition4" Then clbMap.SetItemChecked(5, True)
-                        If dialog1 = "z:,harddisk0\partition5" Then clbMap.SetItemChecked(6, True)
+                        If map = "c:,harddisk0\partition2" Then clbMap.SetItemChecked(0, True)
+                        If map = "d:,harddisk0\partition0" Then clbMap.SetItemChecked(1, True)
+                        If map = "e:,harddisk0\partition1" Then clbMap.SetItemChecked(2, True)
+                        If map = "f:,harddisk0\partition6" Then clbMap.SetItemChecked(3, True)
+                        If map = "x:,harddisk0\partition3" Then clbMap.SetItemChecked(4, True)
+                        If map = "y:,harddisk0\partition4" Then clbMap.SetItemChecked(5, True)
+                        If map = "z:,harddisk0\partition5" Then clbMap.SetItemChecked(6, True)
                         line = objReader.ReadLine
                         line = LCase(Replace(Trim(line), vbTab, ""))
                     Loop

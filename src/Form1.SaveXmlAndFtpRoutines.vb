@@ -106,33 +106,33 @@ Partial Public Class Form1
 
                 Dim row() As DataRow
 
-                Dim dr As DataRow
-                Dim dr_a As DataRow
-                Dim dr_b As DataRow
-                Dim dr_c As DataRow
-                Dim dr_d As DataRow
+                Dim musicRow As DataRow
+                Dim pictureRow As DataRow
+                Dim videoRow As DataRow
+                Dim appRow As DataRow
+                Dim bookmarkRow As DataRow
 
                 row = DTMusic.Select()
                 _XmlDoc.WriteStartElement("music")
 
                 For RowCount = 0 To DTMusic.Rows.Count - 1
 
-                    dr = row(RowCount)
+                    musicRow = row(RowCount)
                     _XmlDoc.WriteStartElement("share")
 
                     _XmlDoc.WriteStartElement("name")
-                    _XmlDoc.WriteString(dr("name").ToString)
+                    _XmlDoc.WriteString(musicRow("name").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteStartElement("url")
-                    _XmlDoc.WriteString(dr("url").ToString)
+                    _XmlDoc.WriteString(musicRow("url").ToString)
                     _XmlDoc.WriteEndElement()
 
                     ' cachesize is only written when the column has text. Apps have no cachesize
                     ' and bookmarks use "path" instead of "url".
-                    If dr("cache size").ToString <> "" Then
+                    If musicRow("cache size").ToString <> "" Then
                         _XmlDoc.WriteStartElement("cachesize")
-                        _XmlDoc.WriteString(dr("cache size").ToString)
+                        _XmlDoc.WriteString(musicRow("cache size").ToString)
                         _XmlDoc.WriteEndElement()
                     End If
 
@@ -147,20 +147,20 @@ Partial Public Class Form1
 
                 For RowCount = 0 To DTPictures.Rows.Count - 1
 
-                    dr_a = row(RowCount)
+                    pictureRow = row(RowCount)
                     _XmlDoc.WriteStartElement("share")
 
                     _XmlDoc.WriteStartElement("name")
-                    _XmlDoc.WriteString(dr_a("name").ToString)
+                    _XmlDoc.WriteString(pictureRow("name").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteStartElement("url")
-                    _XmlDoc.WriteString(dr_a("url").ToString)
+                    _XmlDoc.WriteString(pictureRow("url").ToString)
                     _XmlDoc.WriteEndElement()
 
-                    If dr_a("cache size").ToString <> "" Then
+                    If pictureRow("cache size").ToString <> "" Then
                         _XmlDoc.WriteStartElement("cachesize")
-                        _XmlDoc.WriteString(dr_a("cache size").ToString)
+                        _XmlDoc.WriteString(pictureRow("cache size").ToString)
                         _XmlDoc.WriteEndElement()
                     End If
 
@@ -174,20 +174,20 @@ Partial Public Class Form1
 
                 For RowCount = 0 To DTVideo.Rows.Count - 1
 
-                    dr_b = row(RowCount)
+                    videoRow = row(RowCount)
                     _XmlDoc.WriteStartElement("share")
 
                     _XmlDoc.WriteStartElement("name")
-                    _XmlDoc.WriteString(dr_b("name").ToString)
+                    _XmlDoc.WriteString(videoRow("name").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteStartElement("url")
-                    _XmlDoc.WriteString(dr_b("url").ToString)
+                    _XmlDoc.WriteString(videoRow("url").ToString)
                     _XmlDoc.WriteEndElement()
 
-                    If dr_b("cache size").ToString <> "" Then
+                    If videoRow("cache size").ToString <> "" Then
                         _XmlDoc.WriteStartElement("cachesize")
-                        _XmlDoc.WriteString(dr_b("cache size").ToString)
+                        _XmlDoc.WriteString(videoRow("cache size").ToString)
                         _XmlDoc.WriteEndElement()
                     End If
 
@@ -201,15 +201,15 @@ Partial Public Class Form1
 
                 For RowCount = 0 To DTApps.Rows.Count - 1
 
-                    dr_c = row(RowCount)
+                    appRow = row(RowCount)
                     _XmlDoc.WriteStartElement("share")
 
                     _XmlDoc.WriteStartElement("name")
-                    _XmlDoc.WriteString(dr_c("name").ToString)
+                    _XmlDoc.WriteString(appRow("name").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteStartElement("url")
-                    _XmlDoc.WriteString(dr_c("url").ToString)
+                    _XmlDoc.WriteString(appRow("url").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteEndElement()
@@ -224,15 +224,15 @@ Partial Public Class Form1
 
                 For RowCount = 0 To DTBookmarks.Rows.Count - 1
 
-                    dr_d = row(RowCount)
+                    bookmarkRow = row(RowCount)
                     _XmlDoc.WriteStartElement("bookmark")
 
                     _XmlDoc.WriteStartElement("name")
-                    _XmlDoc.WriteString(dr_d("name").ToString)
+                    _XmlDoc.WriteString(bookmarkRow("name").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteStartElement("path")
-                    _XmlDoc.WriteString(dr_d("path").ToString)
+                    _XmlDoc.WriteString(bookmarkRow("path").ToString)
                     _XmlDoc.WriteEndElement()
 
                     _XmlDoc.WriteEndElement()
